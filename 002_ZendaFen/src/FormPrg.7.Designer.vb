@@ -1,0 +1,54 @@
+Partial Class FormPrg
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LabUnitCurrency As System.Windows.Forms.Label
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabAnnualInterestUnit As System.Windows.Forms.Label
+    Friend WithEvents LabInflationUnit As System.Windows.Forms.Label
+    Friend WithEvents LabEnergyCostUnit As System.Windows.Forms.Label
+    Friend WithEvents LabCalculationPeriodUnit As System.Windows.Forms.Label
+    Friend WithEvents LabTotalLoadUnit As System.Windows.Forms.Label
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents CloseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BtnShowResoult As System.Windows.Forms.Button
+    Friend WithEvents LabLumPriceUnit As System.Windows.Forms.Label
+    Friend WithEvents TextLuminairePrice As System.Windows.Forms.TextBox
+    Friend WithEvents LabLuminairePrice As System.Windows.Forms.Label
+    Friend WithEvents LabLightSourcePriceUnit As System.Windows.Forms.Label
+    Friend WithEvents TextLightSourcePrice As System.Windows.Forms.TextBox
+    Friend WithEvents LabLampPrice As System.Windows.Forms.Label
+    Friend WithEvents LabMaterialLaberCostUnit As System.Windows.Forms.Label
+    Friend WithEvents TextMaterialLaberCost As System.Windows.Forms.TextBox
+    Friend WithEvents LabMaterialLaberCost As System.Windows.Forms.Label
+    Friend WithEvents TabUsage As System.Windows.Forms.TabPage
+    Friend WithEvents TextUsageFactor As System.Windows.Forms.TextBox
+    Friend WithEvents LabUsageFactor As System.Windows.Forms.Label
+    Friend WithEvents LabBurningDurationUnit As System.Windows.Forms.Label
+    Friend WithEvents LabBurningDuration As System.Windows.Forms.Label
+    Friend WithEvents LabLampLifeTimeUnit As System.Windows.Forms.Label
+    Friend WithEvents TextLampLifeTime As System.Windows.Forms.TextBox
+    Friend WithEvents LabLampLifeTime As System.Windows.Forms.Label
+    Friend WithEvents LabMaintenanceCostUnit As System.Windows.Forms.Label
+    Friend WithEvents TextMaintenanceCost As System.Windows.Forms.TextBox
+    Friend WithEvents LabMaintenanceCost As System.Windows.Forms.Label
+    Friend WithEvents GroupMaintenance As System.Windows.Forms.GroupBox
+    Friend WithEvents LabOpTimeBefCleanUnit As System.Windows.Forms.Label
+    Friend WithEvents LabOpTimeBefClean As System.Windows.Forms.Label
+    Friend WithEvents TextOpTimeBefClean As System.Windows.Forms.TextBox
+    Friend WithEvents LabUsageAmountUnit As System.Windows.Forms.Label
+    Friend WithEvents TabContact As System.Windows.Forms.TabPage
+    Friend WithEvents LabReplacementCostUnit As System.Windows.Forms.Label
+    Friend WithEvents TextReplacementCost As System.Windows.Forms.TextBox
+    Friend WithEvents LabReplacementCost As System.Windows.Forms.Label
+    Friend WithEvents TextOurReferenceTelephone As System.Windows.Forms.TextBox
+    Friend WithEvents LabOurReferenceTelephone As System.Windows.Forms.Label
+    Friend WithEvents TextOurReferenceName As System.Windows.Forms.TextBox
+    Friend WithEvents LabOurReferenceName As System.Windows.Forms.Label
+    Friend WithEvents TextOurReferenceFax As System.Windows.Forms.TextBox
+    Friend WithEvents LabOurReferenceFax As System.Windows.Forms.Label
+    Friend WithEvents TextOurReferenceEmail As System.Windows.Forms.TextBox
+    Friend WithEvents LabOurReferenceEmail As System.Windows.Forms.Label
+End Class

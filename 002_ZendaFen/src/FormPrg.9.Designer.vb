@@ -1,0 +1,54 @@
+Partial Class FormPrg
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LabCO2Factor2 As System.Windows.Forms.Label
+    Friend WithEvents LabCO2Factor As System.Windows.Forms.Label
+    Friend WithEvents LabCO2Unit2 As System.Windows.Forms.Label
+    Friend WithEvents LabCO2UnitKgCO As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripMnuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsCreateNewSolutionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManageLuminaireSolutionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManageLuminaireTypeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolTipHelp As System.Windows.Forms.ToolTip
+    Friend WithEvents TableLayoutPanelPrg As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PanelProjTree As System.Windows.Forms.Panel
+    Friend WithEvents PanelProject As System.Windows.Forms.Panel
+    Friend WithEvents PanelLayouts As System.Windows.Forms.Panel
+    Friend WithEvents LabControlEqUnitPerLum As System.Windows.Forms.Label
+    Friend WithEvents TextControlEqPerLum As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBoxControlEq As System.Windows.Forms.GroupBox
+    Friend WithEvents LabControlEqPerLum As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBoxOtherCosts As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents LabOtherCostsPerLum As System.Windows.Forms.Label
+    Friend WithEvents LabOtherCostsUnitPerLum As System.Windows.Forms.Label
+    Friend WithEvents TextOtherCostsPerLum As System.Windows.Forms.TextBox
+    Friend WithEvents ComboOperatingHours As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboUnitCurrency As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnUsageFactorGuide As System.Windows.Forms.Button
+    Friend WithEvents BtnOperatingHoursCalc As System.Windows.Forms.Button
+    Friend WithEvents GroupBoxOperatingHours As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxUsageFasctor As System.Windows.Forms.GroupBox
+    Friend WithEvents GuidesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LightSourceGuideToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UsageFactorGuideToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OperatingHoursCalculatorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UpdatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TableOtherCostsLink As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableControlEqLink As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents CopyLuminaireSolutionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteLuminaireSolutionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TabControlContact As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageOurReference As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageYourReference As System.Windows.Forms.TabPage
+    Friend WithEvents TextYourReferenceName As System.Windows.Forms.TextBox
+    Friend WithEvents LabYourReferenceName As System.Windows.Forms.Label
+End Class
