@@ -83,7 +83,7 @@ Public Class FormUninstaller
                     ' Starting the worker is a side effect of this setter. BtnNext is disabled
                     ' first because starting a busy BackgroundWorker again throws
                     ' InvalidOperationException.
-                    Worker.RunWorkerAsync()
+                    Worker.RunWorkerAsync(New Boolean() {CheckBoxRemoveDB.Checked, CheckBoxRemoveSettings.Checked, CheckBoxRemoveMyDBs.Checked})
             End Select
         End Set
     End Property
@@ -119,7 +119,7 @@ Public Class FormUninstaller
             Dim Dirs() As String
             Dim CurDir As String
             Dim Suffix As String
-            Dim StandartPath() As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData).Split("\")
+            Dim StandartPath() As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData).Split("\"c, "/"c)
             Dim i As Integer
 
             CurDir = ""
@@ -138,7 +138,7 @@ Public Class FormUninstaller
             Next
             Suffix += "\Life Cycle Cost calculator"
 
-            Dirs = System.IO.Directory.GetDirectories(CurDir)
+            Dirs = System.IO.Directory.GetDirectories(CurDir & "\")
             For Each SoreDir As String In Dirs
                 If System.IO.Directory.Exists(SoreDir & Suffix) Then SettingsPaths.Add(SoreDir & Suffix)
             Next
@@ -260,6 +260,27 @@ Public Class FormUninstaller
         End If
     End Function
 
+    Private Sub Worker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        ' e.Argument holds the check boxes, read on the UI thread: database, settings, My luminaires.
+        Dim Remove() As Boolean = e.Argument
+        Dim Dirs As New ArrayList
+        If Remove(0) Then Dirs.Add(DBPath)
+        For Each SettingsPath As String In SettingsPaths(True)
+            If Remove(1) Then AddSpecialFileToRemove(SettingsPath & "\settings.txt")
+            If Remove(2) Then Dirs.Add(SettingsPath & "\My luminaires")
+        Next
+        For Each Dir As String In Dirs
+            If IO.Directory.Exists(Dir) Then FilesToRemove.AddRange(GetFilesIn(Dir))
+        Next
+        For i As Integer = 0 To FilesToRemove.Count - 1
+            Worker.ReportProgress((i + 1) * 100 \ FilesToRemove.Count, New ReportMessage("Removing " & FilesToRemove(i), ReportMessage.MessageTypes.Info))
+            If Not RemoveFile(FilesToRemove(i)) Then Worker.ReportProgress((i + 1) * 100 \ FilesToRemove.Count, New ReportMessage("Could not remove " & FilesToRemove(i), ReportMessage.MessageTypes.Message))
+        Next
+        For Each Dir As String In Dirs
+            If IO.Directory.Exists(Dir) Then RemoveEmptyDirectory(Dir)
+        Next
+    End Sub
+
     Private Sub Worker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles Worker.ProgressChanged
         ' A report without UserState only moves the bar.
         If Not e.UserState Is Nothing Then
@@ -269,6 +290,7 @@ Public Class FormUninstaller
                     LabInfo.Text = State.Message
                 Case ReportMessage.MessageTypes.Message
                     LabMessage.Text = State.Message
+                    LabMessage.Visible = True
             End Select
         End If
         ' The percentage must lie within 0 to 100, the bar's default range, or setting Value

@@ -1,0 +1,36 @@
+Public Class UninstallerTests
+    <Fact>
+    Public Sub RemovesOnlyTheTickedMyLuminairesOfEveryUser()
+        Dim Homes As String = Path.Combine(Path.GetTempPath(), "untest" & Guid.NewGuid.ToString("N"))
+        Dim OldConfig As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        For Each User As String In {"user", "other"}
+            Dim Dir As String = Path.Combine(Homes, User, ".config", "Life Cycle Cost calculator")
+            Directory.CreateDirectory(Path.Combine(Dir, "My luminaires", "sub"))
+            File.WriteAllText(Path.Combine(Dir, "settings.txt"), "s")
+            File.WriteAllText(Path.Combine(Dir, "My luminaires", "sub", "a.lccl"), "l")
+        Next
+        ' Mono reads HOME once, but XDG_CONFIG_HOME (its ApplicationData) on every call.
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(Homes, "user", ".config"))
+        Try
+            Dim Form As New NorsaVio.FormUninstaller
+            Dim Box = Function(Name As String) CType(Form.Controls.Find(Name, True)(0), CheckBox)
+            Box("CheckBoxRemoveDB").Checked = False
+            Box("CheckBoxRemoveSettings").Checked = False
+            Box("CheckBoxRemoveMyDBs").Checked = True
+            Form.Page = NorsaVio.FormUninstaller.Pages.UninstallingFiles
+            Dim Info As Control = Form.Controls.Find("LabInfo", True)(0)
+            Dim Until As Date = Now.AddSeconds(20)
+            Do While Info.Text <> "Additional files uninstalled successfully" And Now < Until
+                Application.DoEvents()
+            Loop
+            For Each User As String In {"user", "other"}
+                Dim Dir As String = Path.Combine(Homes, User, ".config", "Life Cycle Cost calculator")
+                Assert.False(Directory.Exists(Path.Combine(Dir, "My luminaires")))
+                Assert.True(File.Exists(Path.Combine(Dir, "settings.txt")))
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", OldConfig)
+            Directory.Delete(Homes, True)
+        End Try
+    End Sub
+End Class
