@@ -176,6 +176,7 @@ Public Class FormOptions
 
     Private Sub CheckBoxPopUpHelp_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxPopUpHelp.CheckedChanged
         FormPrg.ToolTipHelp.Active = CheckBoxPopUpHelp.Checked
+        Root.UsePopUpHelp = CheckBoxPopUpHelp.Checked
     End Sub
 
     Private Sub ComboUnitCurrency_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ComboUnitCurrency.Validating

@@ -218,7 +218,7 @@ Partial Public Class FormOutput
                         PageLuminaireSolutionCostComparison(ProjectClass, e, PageArea)
                     Case LCCclass.PageHead.PageType.PageWattagePerAreaAndVolumeComparison
                         PageWattagePerAreaAndVolumeComparison(ProjectClass, e, PageArea)
-                    Case LCCclass.PageHead.PageType.PageLuminaireDetails
+                    Case LCCclass.PageHead.PageType.PageLuminaireCostDetails
                         PageLuminaireDetails(CurrentHead.Content, e, PageArea)
                     Case LCCclass.PageHead.PageType.PageLifeCycleCostDiagrams
                         PageLifeCycleCostDiagrams(ProjectClass, e, PageArea)

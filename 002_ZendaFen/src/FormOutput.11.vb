@@ -127,23 +127,27 @@ Partial Public Class FormOutput
         ' any interface language. Unknown text exits before any page visibility changes.
         Select Case Root.TranslateBack(ComboOutputPresets.Text)
             Case "Presence method (standard)"
-                PresetObjects.Add(LCCclass.PageHead.PageType.PresencePlot, True)
-                PresetObjects.Add(LCCclass.PageHead.PageType.UserPlanePresence, True)
-                PresetObjects.Add(LCCclass.PageHead.PageType.PresenceSummary, True)
-                PresetObjects.Add(LCCclass.PageHead.PageType.EndPageHead, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageTitle, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageLuminaireSolutionCostComparison, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageLifeCycleCostDiagrams, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageCO2EmmitionDiagrams, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageSolutionSummary, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageLuminaireCostDetails, True)
             Case "Cost growth method"
-                PresetObjects.Add(LCCclass.PageHead.PageType.PresencePlot, True)
-                PresetObjects.Add(LCCclass.PageHead.PageType.CostGrowthPlot, True)
-                PresetObjects.Add(LCCclass.PageHead.PageType.UserPlanePresenceCostGrowth, True)
-                PresetObjects.Add(LCCclass.PageHead.PageType.FinalSpectrumIsoLines, True)
-                PresetObjects.Add(LCCclass.PageHead.PageType.EndPageHead, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageTitle, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageSolutionCostGrowth, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageLuminaireCostGrowth, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageCostGrowthComparison, True)
             Case "Presence and cost growth method"
-                PresetObjects.Add(LCCclass.PageHead.PageType.PresencePlot, True)
-                PresetObjects.Add(LCCclass.PageHead.PageType.UserPlanePresence, True)
-                PresetObjects.Add(LCCclass.PageHead.PageType.PresenceSummary, True)
-                PresetObjects.Add(LCCclass.PageHead.PageType.CostGrowthPlot, True)
-                PresetObjects.Add(LCCclass.PageHead.PageType.UserPlanePresenceCostGrowth, True)
-                PresetObjects.Add(LCCclass.PageHead.PageType.EndPageHead, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageTitle, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageLuminaireSolutionCostComparison, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageLifeCycleCostDiagrams, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageCO2EmmitionDiagrams, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageSolutionSummary, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageLuminaireCostDetails, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageSolutionCostGrowth, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageLuminaireCostGrowth, True)
+                PresetObjects.Add(LCCclass.PageHead.PageType.PageCostGrowthComparison, True)
             Case Else
                 Exit Sub
         End Select

@@ -143,7 +143,7 @@ Partial Public Class FormOutput
 
     End Sub
 
-    Function FormatValue(ByVal Value As Double, ByVal Unit As String, Optional ByVal Prefixed As Boolean = False, Optional ByVal MaxDecimals As Integer = -1, Optional ByVal MinDecimals As Integer = 0, Optional ByVal Spaced As Boolean = True, Optional ByVal ReplacementString As String = "", Optional ByVal BeforeString As String = "") As String()
+    Function FormatValue(ByVal Value As Double, Optional ByVal Unit As String = "", Optional ByVal Prefixed As Boolean = False, Optional ByVal MaxDecimals As Integer = -1, Optional ByVal MinDecimals As Integer = 0, Optional ByVal Spaced As Boolean = True, Optional ByVal ReplacementString As String = "", Optional ByVal BeforeString As String = "") As String()
 
         ' Index 0 holds the value text and index 1 the unit; index 2 is left Nothing.
         Dim ReturnVal(2) As String
@@ -286,6 +286,28 @@ Partial Public Class FormOutput
         WriteColumnValue(Value, UnitWidth, Rectangle, Color, e, FontValue)
 
     End Function
+
+    Function Translate(ByVal Text As String) As String
+        Return Root.Translate(Text)
+    End Function
+
+    ''' <summary>
+    ''' Ties subtotal points (right edges of their rows, in top-down order) to the last point, the
+    ''' total: a grey bracket Width units right of the rightmost point and a head into the total.
+    ''' </summary>
+    Sub DrawArrow(ByVal Points As ArrayList, ByVal Width As Integer, ByVal Colour As Color, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        Dim ArrowPen As New Pen(Colour, 1.5)
+        Dim X As Single = 0
+        For Each P As PointF In Points
+            X = Math.Max(X, P.X + Width)
+        Next
+        For Each P As PointF In Points
+            e.Graphics.DrawLine(ArrowPen, P.X + 2, P.Y, X, P.Y)
+        Next
+        Dim Last As PointF = Points(Points.Count - 1)
+        e.Graphics.DrawLine(ArrowPen, X, CType(Points(0), PointF).Y, X, Last.Y)
+        e.Graphics.FillPolygon(New SolidBrush(Colour), New PointF() {New PointF(Last.X + 1, Last.Y), New PointF(Last.X + 6, Last.Y - 3), New PointF(Last.X + 6, Last.Y + 3)})
+    End Sub
 
     Function FindPDFPrinter(ByVal LetTheUserSelect As Boolean) As Boolean
         Dim PrinterFound As Boolean = False

@@ -541,11 +541,11 @@ Partial Public Class FormOutput
             If Root.ShowPresenceFactors Then
                 ' Average present value factor is the present total divided by the cost per
                 ' change. For example, 12,000 / 10,000 = 1.2.
-                WriteColumnValue(FormatValue(Solution(Double.NaN) / Solution.LightSourceChangeCost, "", False, 3, 1), UnitWidth, New RectangleF(Rotate, New SizeF(ColumnSize.Width, LineHeight)), Brushes.Black, e, FontValue)
+                WriteColumnValue(FormatValue(Solution.TotalPresentLightSourceCost(Double.NaN) / Solution.LightSourceChangeCost, "", False, 3, 1), UnitWidth, New RectangleF(Rotate, New SizeF(ColumnSize.Width, LineHeight)), Brushes.Black, e, FontValue)
                 Rotate.Y += LineHeight
             End If
 
-            WriteColumnValue(FormatValue(Solution(Double.NaN), Project.UnitCurrency.Text, False, 0, 0), UnitWidth, New RectangleF(Rotate, New SizeF(ColumnSize.Width, LineHeight)), BrushLightSource, e, FontValue)
+            WriteColumnValue(FormatValue(Solution.TotalPresentLightSourceCost(Double.NaN), Project.UnitCurrency.Text, False, 0, 0), UnitWidth, New RectangleF(Rotate, New SizeF(ColumnSize.Width, LineHeight)), BrushLightSource, e, FontValue)
 
             InvestmentLine.Add(New PointF(Rotate.X + ColumnSize.Width, Rotate.Y + LineHeight / 2))
 

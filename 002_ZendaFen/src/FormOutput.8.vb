@@ -128,7 +128,7 @@ Partial Public Class FormOutput
             ' Positions 0 to 6 must line up with the legend images 0 to 6 and the label rows drawn
             ' above. Cooling, parasitic and ballast segments are still drawn when their rows are
             ' hidden.
-            Dim ValueList As Double() = New Double() {Solution.TotalInvestmentCost, Solution.TotalPresentCoolingEnergyCost, Solution.TotalPresentParasiticEnergyCost, Solution.TotalPresentEnergyCost(False, False), Solution(Double.NaN), Solution.TotalPresentBallastCost(Double.NaN), Solution.TotalPresentMaintenanceCost(Double.NaN)}
+            Dim ValueList As Double() = New Double() {Solution.TotalInvestmentCost, Solution.TotalPresentCoolingEnergyCost, Solution.TotalPresentParasiticEnergyCost, Solution.TotalPresentEnergyCost(False, False), Solution.TotalPresentLightSourceCost(Double.NaN), Solution.TotalPresentBallastCost(Double.NaN), Solution.TotalPresentMaintenanceCost(Double.NaN)}
 
             Dim GridArea As New Drawing.RectangleF(DiagramArea.Right + Math.Round((PageArea.Right - DiagramArea.Right) / ValidSolutionList.Count) * Sl, PageArea.Y + 130, Math.Round((PageArea.Right - DiagramArea.Right) / ValidSolutionList.Count), BarSize.Height)
             Dim CostBarArea As New Drawing.RectangleF(GridArea.X + GridArea.Width / 2 - BarSize.Width / 2, GridArea.Y, BarSize.Width, BarSize.Height)
@@ -226,7 +226,7 @@ Partial Public Class FormOutput
 
         For Sl As Integer = 0 To ValidSolutionList.Count - 1
             Dim Solution As LCCclass.Solution = ValidSolutionList(Sl)
-            Dim ValueList As Double() = New Double() {Solution.TotalInvestmentCost, Solution.TotalPresentEnergyCost(True, True), Solution(Double.NaN), Solution.TotalPresentMaintenanceCost(Double.NaN)}
+            Dim ValueList As Double() = New Double() {Solution.TotalInvestmentCost, Solution.TotalPresentEnergyCost(True, True), Solution.TotalPresentLightSourceCost(Double.NaN), Solution.TotalPresentMaintenanceCost(Double.NaN)}
 
             Dim GridArea As New Drawing.RectangleF(PageArea.X + Math.Round(PageArea.Width / ValidSolutionList.Count) * Sl, PageArea.Y + 150, Math.Round(PageArea.Width / ValidSolutionList.Count), BarSize.Height)
             Dim Co2BarArea As New Drawing.RectangleF(GridArea.X + Math.Round(GridArea.Width / 2 - BarSize.Width / 2), GridArea.Y, BarSize.Width, BarSize.Height)
@@ -314,6 +314,114 @@ Partial Public Class FormOutput
             SolutionLocation.Y += 30
         Next
 
+    End Function
+
+    ''' <summary>
+    ''' Cost growth of one solution over the calculation period, stacked by cost kind: each line
+    ''' adds one kind to the line below, so the top line is the total.
+    ''' </summary>
+    Public Function PageSolutionCostGrowth(ByVal Solution As LCCclass.Solution, ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal PageArea As Drawing.Rectangle) As Boolean
+        Return PageCostGrowth(Root.Translate("Solution cost growth") & " - " & Solution.Name, Function(Kind) Solution.CostGrowthArray(100, True, Kind > 0, Kind > 1, Kind > 2, Kind > 3), e, PageArea)
+    End Function
+
+    Public Function PageLuminaireCostGrowth(ByVal Luminaire As LCCclass.Luminaire, ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal PageArea As Drawing.Rectangle) As Boolean
+        Return PageCostGrowth(Root.Translate("Luminaire cost growth") & " - " & Luminaire.GetAnyName, Function(Kind) Luminaire.CostGrowthArray(100, True, Kind > 0, Kind > 1, Kind > 2, Kind > 3), e, PageArea)
+    End Function
+
+    ''' <summary>
+    ''' CostGrowth(Kind) gives the growth of the cost kinds 0 to Kind (investment, energy, light
+    ''' source, ballast, maintenance). A kind that adds nothing, such as ballast when no ballast
+    ''' changes are enabled, gets no line of its own.
+    ''' </summary>
+    Function PageCostGrowth(ByVal Heading As String, ByVal CostGrowth As Func(Of Integer, Double()), ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal PageArea As Drawing.Rectangle) As Boolean
+        Dim Names() As String = {"Investment cost", "Energy cost", "Light source cost", "Ballast cost", "Maintenance cost"}
+        Dim Period As Double = Root.Project.CalculationPeriod.ValueAsDouble
+        Dim MaxCost As Double = CostGrowth(4).Max
+        Dim Area As Drawing.Rectangle = DrawLineDiagramAxes(Heading, Period, Root.Translate("year"), MaxCost, Root.Project.UnitCurrency.Text, e, PageArea)
+        Dim Previous As Double() = Nothing
+        Dim Row As Integer = 0
+        For Kind As Integer = 0 To 4
+            Dim Values As Double() = CostGrowth(Kind)
+            If Previous Is Nothing OrElse Not Values.SequenceEqual(Previous) Then
+                ' CostGrowthArray spreads its Samples + 1 values over the period in equal steps.
+                DrawDiagramLine(Area, Values, Period / Values.Length, Period, MaxCost, CostColour(Kind), Root.Translate(Names(Kind)), Row, e)
+                Row += 1
+            End If
+            Previous = Values
+        Next
+    End Function
+
+    ''' <summary>
+    ''' Total cost growth of every valid included solution. Against an existing solution, the
+    ''' time each other solution becomes the cheaper one (DepreciationTime) is marked by a dashed
+    ''' line and written in its legend entry.
+    ''' </summary>
+    Public Function PageCostGrowthComparison(ByVal Project As LCCclass.Project, ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal PageArea As Drawing.Rectangle) As Boolean
+        Dim Period As Double = Project.CalculationPeriod.ValueAsDouble
+        Dim Solutions As ArrayList = Project.GetValidIncludedSolutions
+        Dim Curves As New List(Of Double())
+        For Each Solution As LCCclass.Solution In Solutions
+            Curves.Add(Solution.CostGrowthArray(100))
+        Next
+        Dim MaxCost As Double = Curves.Max(Function(Curve) Curve.Max)
+        Dim Area As Drawing.Rectangle = DrawLineDiagramAxes(Root.Translate("Cost growth comparison"), Period, Root.Translate("year"), MaxCost, Project.UnitCurrency.Text, e, PageArea)
+        For Sl As Integer = 0 To Solutions.Count - 1
+            Dim Solution As LCCclass.Solution = Solutions(Sl)
+            Dim Name As String = Solution.Name
+            If Project.HasExisting And Not Solution.Existing Then
+                Dim PayOff As Double = Solution.DepreciationTime
+                Name &= " - " & Root.Translate("Pay-Off time") & ": " & FormatValue(PayOff, "", False, 1, 1)(0) & " " & Root.Translate("year")
+                Dim X As Single = Area.X + PayOff / Period * Area.Width
+                If Not Double.IsInfinity(PayOff) Then e.Graphics.DrawLine(New Pen(CostColour(Sl), 1) With {.DashStyle = DashStyle.Dash}, X, Area.Y, X, Area.Bottom)
+            End If
+            DrawDiagramLine(Area, Curves(Sl), Period / Curves(Sl).Length, Period, MaxCost, CostColour(Sl), Name, Sl, e)
+        Next
+    End Function
+
+    ''' <summary>
+    ''' Share of the luminaire type's ballasts still working after a number of operating hours,
+    ''' from BallastLifeCurve up to its last point.
+    ''' </summary>
+    Public Function PageLuminaireBallastLossDiagram(ByVal Luminaire As LCCclass.Luminaire, ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal PageArea As Drawing.Rectangle) As Boolean
+        Dim MaxHours As Double = Luminaire.BallastMaximumLifeTime * Luminaire.BallastLifeTimeWith10Reduction.ValueAsDouble
+        Dim Survivors(100) As Double
+        For i As Integer = 0 To 100
+            Survivors(i) = Luminaire.BallastSurvivorFactor(i * MaxHours / 100) * 100
+        Next
+        Dim Area As Drawing.Rectangle = DrawLineDiagramAxes(Root.Translate("Ballast loss diagram") & " - " & Luminaire.GetAnyName, MaxHours, Root.Translate("hours"), 100, "%", e, PageArea)
+        DrawDiagramLine(Area, Survivors, MaxHours / 100, MaxHours, 100, CostColour(3), Root.Translate("Working ballasts"), 0, e)
+    End Function
+
+    ''' <summary>
+    ''' Writes the page heading and the axes of a line diagram over the upper half of the page,
+    ''' and returns the diagram rectangle.
+    ''' </summary>
+    Function DrawLineDiagramAxes(ByVal Heading As String, ByVal MaxX As Double, ByVal LabelX As String, ByVal MaxY As Double, ByVal LabelY As String, ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal PageArea As Drawing.Rectangle) As Drawing.Rectangle
+        e.Graphics.DrawString(Heading, getSizeRegulatedFont(e, Heading, FontHeading1, New SizeF(PageArea.Width, 30), 4), Brushes.Black, New RectangleF(PageArea.X, PageArea.Y + 50, PageArea.Width, 30), FormatHeading)
+        Dim Area As New Drawing.Rectangle(PageArea.X + 70, PageArea.Y + 150, PageArea.Width - 100, PageArea.Height \ 2)
+        DrawDiagramMarkings(Area, 10, MaxX, LabelX, 5, MaxY, LabelY, e)
+        Return Area
+    End Function
+
+    ''' <summary>
+    ''' Draws Values, value i at X = i * StepX, as a line in the diagram area, and its legend entry
+    ''' in row Row below the diagram.
+    ''' </summary>
+    Sub DrawDiagramLine(ByVal Area As Drawing.Rectangle, ByVal Values As Double(), ByVal StepX As Double, ByVal MaxX As Double, ByVal MaxY As Double, ByVal Colour As Color, ByVal Name As String, ByVal Row As Integer, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        Dim LinePen As New Pen(Colour, 2)
+        Dim Points(Values.Length - 1) As PointF
+        For i As Integer = 0 To Values.Length - 1
+            Points(i) = New PointF(Area.X + i * StepX / MaxX * Area.Width, Area.Bottom - Values(i) / MaxY * Area.Height)
+        Next
+        e.Graphics.DrawLines(LinePen, Points)
+        Dim LegendY As Integer = Area.Bottom + 50 + Row * LineHeight
+        e.Graphics.DrawLine(LinePen, Area.X, LegendY, Area.X + 25, LegendY)
+        e.Graphics.DrawString(Name, FontNormal, Brushes.Black, Area.X + 35, LegendY, FormatVerticalAlignCenter)
+    End Sub
+
+    ''' <summary>Colour of cost kind Index (investment, energy, light source, ballast, maintenance), repeating after five.</summary>
+    Function CostColour(ByVal Index As Integer) As Color
+        Return CType(New Brush() {BrushInvestment, BrushEnergy, BrushLightSource, BrushBallast, BrushMaintenance}(Index Mod 5), SolidBrush).Color
     End Function
 
 #End Region

@@ -4,12 +4,13 @@ Imports LCCclass.functions2
 Partial Public Class FormPrg
     Inherits System.Windows.Forms.Form
 
-    Sub FormPrg_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Sub FormPrg_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Root.FormPrgLoaded = True
         prgPath = System.Reflection.Assembly.GetExecutingAssembly.Location
-        ' Strips the executable name, leaving the folder without a trailing backslash. For
+        PrgReleaseDate = File.GetLastWriteTime(prgPath)
+        ' Strips the executable name, leaving the folder without a trailing separator. For
         ' example, "C:\App\prog.exe" becomes "C:\App".
-        prgPath = prgPath.Remove(prgPath.LastIndexOf("\"), prgPath.Length - prgPath.LastIndexOf("\"))
+        prgPath = Path.GetDirectoryName(prgPath)
         ' These items share the tree's context menus, so enabling or disabling a menu also affects
         ' the main menu entries.
         CreateNewLumToolStripMenuItem.DropDown = MenuCreateLuminaire
@@ -507,7 +508,7 @@ Partial Public Class FormPrg
     ''' If the user keeps the project, closing is cancelled. The updater is still cancelled and
     ''' settings are still saved in that case.
     ''' </summary>
-    Private Sub FormPrg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FormPrg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         If projTree.Nodes.Count Then
             If DiscardProject(projTree.Nodes(0).Tag) = False Then
@@ -519,6 +520,10 @@ Partial Public Class FormPrg
             BackgroundWorkerUpdater.CancelAsync()
         End If
 
+        Root.prgWindowState = WindowState.ToString
+        If WindowState = FormWindowState.Normal Then
+            Root.posX = Left : Root.posY = Top : Root.sizeX = Width : Root.sizeY = Height
+        End If
         Root.SaveSettingsToFile()
     End Sub
 

@@ -623,7 +623,7 @@ Partial Public Class FormPrg
 #End Region
 
 
-    Private Sub FormPrg_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FormPrg_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' VB's Or does not short-circuit, so LoadSettingsFromFileSuccessful is read even when the
         ' settings file is missing. The first options dialog opens centred on screen, and later
         ' ones open over this form.

@@ -5,6 +5,10 @@ Imports System.ComponentModel
 Partial Public Class FormPrg
     Inherits System.Windows.Forms.Form
 
+    Private Function Translate(ByVal Text As String) As String
+        Return Root.Translate(Text)
+    End Function
+
 #Region "TextBlockChangeEvents"
     '___________________________________________________________________________________________________________LCCclass.Project OUR REFERENCE
     Private Sub TextContactEmail_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextOurReferenceEmail.TextChanged
@@ -230,7 +234,7 @@ Partial Public Class FormPrg
         ComboOperatingHours.Text = currLuminaire.OperatingHours.Text
         ' The time-connected box is recolored from the luminaire's TimeConnectedToPowerValid flag
         ' once operating hours are committed, not only when its own text changes.
-        TextTimeConnectedToPower.BackColor = GetValidColor(currLuminaire.TimeConnectedToPowerValid)
+        TextTimeConnectedToPower.BackColor = Root.GetValidColor(currLuminaire.TimeConnectedToPowerValid)
     End Sub
 
     Private Sub TextUsageFactor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextUsageFactor.TextChanged
@@ -423,7 +427,7 @@ Partial Public Class FormPrg
         ' own validity flag after saving.
         Dim currLuminaire As LCCclass.Luminaire = DirectCast(projTree.SelectedNode.Tag, LCCclass.Luminaire)
         SaveValue(currLuminaire.TimeConnectedToPower, TextTimeConnectedToPower)
-        TextTimeConnectedToPower.BackColor = GetValidColor(currLuminaire.TimeConnectedToPowerValid)
+        TextTimeConnectedToPower.BackColor = Root.GetValidColor(currLuminaire.TimeConnectedToPowerValid)
     End Sub
 
     Private Sub ComboBoxBallastLifeTime_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxBallastLifeTimeWith10Reduction.TextChanged

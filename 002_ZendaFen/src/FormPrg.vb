@@ -89,7 +89,7 @@ Partial Public Class FormPrg
     ''' ArgumentNullException, so anything that builds file paths from it must run after it is set.
     ''' </summary>
     Public prgPath As String
-    Public Root As Root
+    Public Root As New Root
     ''' <summary>
     ''' An unassigned Date holds Date.MinValue. Comparisons against it succeed silently and raise no
     ''' error, so anything that compares release dates must run after it is set.

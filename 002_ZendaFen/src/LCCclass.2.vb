@@ -8,6 +8,10 @@ Partial Public Class LCCclass
             Public AllValuesLoaded As Boolean
             Public Message As String
 
+            Public Sub New(ByVal SetRoot As Root)
+                Root = SetRoot
+            End Sub
+
             ''' <summary>
             ''' Loads a project file. Determines the file format and calls the appropriate functions.
             ''' </summary>

@@ -271,8 +271,8 @@ Partial Public Class LCCclass
                     ' Assigning through the properties also sets Project.Saved to False. For
                     ' Existing = True it clears the flag on the other solutions.
                     Case "Name" : Name = XMLSolution.ChildNodes(SolutionElementNr).InnerText
-                    Case "Existing" : Existing = Root.Bool(XMLSolution.ChildNodes(SolutionElementNr).InnerText)
-                    Case "Included" : Included = Root.Bool(XMLSolution.ChildNodes(SolutionElementNr).InnerText)
+                    Case "Existing" : Existing = Root.StringToBoolean(XMLSolution.ChildNodes(SolutionElementNr).InnerText)
+                    Case "Included" : Included = Root.StringToBoolean(XMLSolution.ChildNodes(SolutionElementNr).InnerText)
                     Case "Notes" : Notes = XMLSolution.ChildNodes(SolutionElementNr).InnerText
 
                     Case "pages"
@@ -282,8 +282,8 @@ Partial Public Class LCCclass
                         For Each XMLPage As XmlNode In XMLPages.ChildNodes
                             ' Each page element needs Name and PageNumber children. Unknown page
                             ' names are reported and skipped, never added.
-                            If Pages.ContainsKey(Project.PageType(XMLPage.Item("Name").InnerText)) Then
-                                Dim Page As PageHead = Pages.Item(Project.PageType(XMLPage.Item("Name").InnerText))
+                            If Pages.ContainsKey(Project.PageNameToPageType(XMLPage.Item("Name").InnerText)) Then
+                                Dim Page As PageHead = Pages.Item(Project.PageNameToPageType(XMLPage.Item("Name").InnerText))
                                 Page.PageNumber = CInt(XMLPage.Item("PageNumber").InnerText)
                             Else
                                 AllValuesLoaded = False

@@ -146,7 +146,7 @@ Partial Public Class LCCclass
             XML.WriteEndElement()
         End Function
 
-        Public ReadOnly Property StringToBoolean(ByVal Text As String) As Boolean
+        Default Public ReadOnly Property StringToBoolean(ByVal Text As String) As Boolean
             Get
                 ' Only the text "True" gives True. Anything else, including an empty string, gives
                 ' False.
@@ -464,6 +464,209 @@ Partial Public Class LCCclass
         Public ColorValid, ColorInvalid, ColorInactive As Color
         Public ProjtreeFontNotExisting As Font
         Public ProjtreeFontExisting As Font
+
+        Public Sub New()
+            ProgramPath = Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location)
+            Dim Version As Version = Reflection.Assembly.GetExecutingAssembly.GetName.Version
+            ProgramVersion = Version.Major & "." & Version.Minor & If(Version.Build > 0, "." & Version.Build, "")
+            FileVersion = "2.0"
+            FileVersionLuminaireFile = "1.0"
+            DecimalChar = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+            LanguageDictionary = New Dictionary(Of String, String)
+            LanguageDictionaryBack = New Dictionary(Of String, String)
+            EnergyPrices = New Dictionary(Of String, String)
+            EnergyPrices.Add("EUR", AddDecimal(0.1))
+            EnergyPrices.Add("NOK", AddDecimal(0.8))
+            EnergyPrices.Add("SEK", AddDecimal(1))
+            EnergyPrices.Add("DKK", AddDecimal(0.75))
+            EnergyPrices.Add("GBP", AddDecimal(0.12))
+            EnergyPrices.Add("USD", AddDecimal(0.12))
+            ColorValid = Color.White
+            ColorInvalid = Color.FromArgb(255, 200, 200)
+            ColorInactive = SystemColors.Control
+            ProjtreeFontNotExisting = New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
+            ProjtreeFontExisting = New Font("Microsoft Sans Serif", 8.25, FontStyle.Italic)
+            OurLogoBuffer = {CByte(0)}
+            LogoImageSize = New Size(400, 150)
+            PageMargins = New Printing.Margins(50, 50, 50, 50)
+            PrinterPaperRect = New Rectangle(50, 50, 727, 1069)
+            sizeX = 1000 : sizeY = 720 : prgWindowState = "Normal"
+            OutputWidth = 1000 : OutputHeight = 720 : OutputSplitterPosition = 250 : OutputWindowState = "Normal"
+            UsageFactorGuideSize = New Size(640, 480)
+            DatabaseViewerSize = New Size(900, 600)
+            OutputZoom = "100%"
+            UnitWattage = "W"
+            UnitCurrency = "EUR"
+            LampType = "ILCOS"
+            ProjectFolder = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+            ResentProjFiles = ""
+            PDFPrinter = ""
+            NewPresenceMethod = True
+            ShowWelcomeDialog = True
+            NewAutomaticUpdateCheck = True
+            UsePopUpHelp = True
+            InnerLanguage = "English"
+            LoadSettingsFromFileSuccessful = LoadSettingsFromFile()
+            ' Who has turned the automatic update check off is asked at start to turn it on again.
+            AskIfUseAutomaticUpdateCheck = Not NewAutomaticUpdateCheck
+            Language = InnerLanguage
+        End Sub
+
+        ''' <summary>The company database folder that the Updater writes to.</summary>
+        Public ReadOnly Property CompanyDBPath() As String
+            Get
+                Return New Updater(ProgramCompany, ProgramPath, ProgramSharedPath, "", False, False, "").LocalDBPath
+            End Get
+        End Property
+
+        Public ReadOnly Property CompanyDBImagePath() As String
+            Get
+                Return CompanyDBPath & "\images"
+            End Get
+        End Property
+
+        ''' <summary>The db.txt that ships with the program.</summary>
+        Public ReadOnly Property CompanyDBBackupFilePath() As String
+            Get
+                Return ProgramPath & "\db\db.txt"
+            End Get
+        End Property
+
+        ''' <summary>The user's "My luminaires" folder of .lccl files.</summary>
+        Public ReadOnly Property MyDatabasePath() As String
+            Get
+                Return ProgramUserPath & "\My luminaires"
+            End Get
+        End Property
+
+        ''' <summary>Number text with DecimalChar and always a decimal part: 12 gives "12,0" where DecimalChar is ",".</summary>
+        Public Function AddDecimal(ByVal Number As Object) As String
+            Dim Text As String = CStr(Number).Replace(If(DecimalChar = ",", ".", ","), DecimalChar)
+            If Text = "" Or Text.Contains(DecimalChar) Then Return Text
+            Return Text & DecimalChar & "0"
+        End Function
+
+        Public Function GetValidColor(ByVal Valid As Boolean) As Color
+            Return If(Valid, ColorValid, ColorInvalid)
+        End Function
+
+        Public Function GetDefaultEnergyPrice(ByVal Currency As String) As String
+            If EnergyPrices.ContainsKey(Currency) Then Return EnergyPrices(Currency)
+            Return ""
+        End Function
+
+        Public Function RemoveInvalidFileChars(ByVal Name As String) As String
+            For Each Ch As Char In Path.GetInvalidFileNameChars
+                Name = Name.Replace(Ch, "")
+            Next
+            Return Name
+        End Function
+
+        ''' <summary>Keeps the printable area of the page being printed.</summary>
+        Public Sub UpdatePrinterSettings(ByVal e As Printing.PrintPageEventArgs)
+            PrinterPaperRect = e.MarginBounds
+        End Sub
+
+        ''' <summary>The recent projects, newest first, as menu items with the path in Tag.</summary>
+        Public ReadOnly Property SetRecentProjects() As ArrayList
+            Get
+                SetRecentProjects = New ArrayList
+                For Each FilePath As String In ResentProjFiles.Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
+                    Dim Item As New ToolStripMenuItem(FilePath)
+                    Item.Tag = FilePath
+                    SetRecentProjects.Add(Item)
+                Next
+            End Get
+        End Property
+
+        Public WriteOnly Property AddRecentProject(ByVal Menu As ToolStripMenuItem) As String
+            Set(ByVal FilePath As String)
+                RemoveRecentProject(Menu, FilePath)
+                ResentProjFiles = String.Join("|", (FilePath & "|" & ResentProjFiles).Split("|"c).Take(10)).TrimEnd("|"c)
+                FillRecentProjects(Menu)
+            End Set
+        End Property
+
+        Public Sub RemoveRecentProject(ByVal Menu As ToolStripMenuItem, ByVal FilePath As String)
+            ResentProjFiles = String.Join("|", ResentProjFiles.Split("|"c).Where(Function(P) P <> FilePath And P <> ""))
+            FillRecentProjects(Menu)
+        End Sub
+
+        Private Sub FillRecentProjects(ByVal Menu As ToolStripMenuItem)
+            Menu.DropDownItems.Clear()
+            For Each Item As ToolStripItem In SetRecentProjects
+                Menu.DropDownItems.Add(Item)
+            Next
+        End Sub
+
+        Private ReadOnly Property SettingsFilePath() As String
+            Get
+                Return ProgramUserPath & "\settings.txt"
+            End Get
+        End Property
+
+        ''' <summary>Writes the settings as lines of name, tab and value.</summary>
+        Public Sub SaveSettingsToFile()
+            Dim S As New Dictionary(Of String, String)
+            S("Language") = Language
+            S("Window") = String.Join(",", posX, posY, sizeX, sizeY, prgWindowState)
+            S("Output") = String.Join(",", OutputPosX, OutputPosY, OutputWidth, OutputHeight, OutputSplitterPosition, OutputWindowState)
+            S("OutputZoom") = OutputZoom
+            S("UsageFactorGuideSize") = UsageFactorGuideSize.Width & "," & UsageFactorGuideSize.Height
+            S("DatabaseViewerSize") = DatabaseViewerSize.Width & "," & DatabaseViewerSize.Height
+            S("LampType") = LampType
+            S("ProjectFolder") = ProjectFolder
+            S("UnitWattage") = UnitWattage
+            S("UnitCurrency") = UnitCurrency
+            S("PageMargins") = String.Join(",", PageMargins.Left, PageMargins.Right, PageMargins.Top, PageMargins.Bottom)
+            S("PDFPrinter") = PDFPrinter
+            S("OurReference") = String.Join("|", OurReferenceName, OurReferenceTelephone, OurReferenceFax, OurReferenceEmail, OurReferenceCompany1, OurReferenceCompany2, OurReferenceAddress1, OurReferenceAddress2)
+            S("OurLogo") = Convert.ToBase64String(OurLogoBuffer)
+            S("RecentProjects") = ResentProjFiles
+            S("Flags") = String.Join(",", UsePopUpHelp, NewAutomaticUpdateCheck, UpdatesMustBeConfirmed, ShowWelcomeDialog, DatabaseUpdateComplete)
+            Directory.CreateDirectory(ProgramUserPath)
+            File.WriteAllLines(SettingsFilePath, S.Select(Function(Setting) Setting.Key & vbTab & Setting.Value))
+        End Sub
+
+        ''' <summary>Reads what SaveSettingsToFile wrote. False when the file is missing or incomplete.</summary>
+        Public Function LoadSettingsFromFile() As Boolean
+            If Not File.Exists(SettingsFilePath) Then Return False
+            Dim S As New Dictionary(Of String, String)
+            For Each Line As String In File.ReadAllLines(SettingsFilePath)
+                Dim Parts() As String = Line.Split(New Char() {vbTab}, 2)
+                If Parts.Length = 2 Then S(Parts(0)) = Parts(1)
+            Next
+            Try
+                InnerLanguage = S("Language")
+                Dim W() As String = S("Window").Split(","c)
+                posX = W(0) : posY = W(1) : sizeX = W(2) : sizeY = W(3) : prgWindowState = W(4)
+                Dim O() As String = S("Output").Split(","c)
+                OutputPosX = O(0) : OutputPosY = O(1) : OutputWidth = O(2) : OutputHeight = O(3) : OutputSplitterPosition = O(4) : OutputWindowState = O(5)
+                OutputZoom = S("OutputZoom")
+                Dim G() As String = S("UsageFactorGuideSize").Split(","c)
+                UsageFactorGuideSize = New Size(G(0), G(1))
+                Dim D() As String = S("DatabaseViewerSize").Split(","c)
+                DatabaseViewerSize = New Size(D(0), D(1))
+                LampType = S("LampType")
+                ProjectFolder = S("ProjectFolder")
+                UnitWattage = S("UnitWattage")
+                UnitCurrency = S("UnitCurrency")
+                Dim M() As String = S("PageMargins").Split(","c)
+                PageMargins = New Printing.Margins(M(0), M(1), M(2), M(3))
+                PDFPrinter = S("PDFPrinter")
+                Dim R() As String = S("OurReference").Split("|"c)
+                OurReferenceName = R(0) : OurReferenceTelephone = R(1) : OurReferenceFax = R(2) : OurReferenceEmail = R(3)
+                OurReferenceCompany1 = R(4) : OurReferenceCompany2 = R(5) : OurReferenceAddress1 = R(6) : OurReferenceAddress2 = R(7)
+                OurLogoBuffer = Convert.FromBase64String(S("OurLogo"))
+                ResentProjFiles = S("RecentProjects")
+                Dim F() As String = S("Flags").Split(","c)
+                UsePopUpHelp = F(0) : NewAutomaticUpdateCheck = F(1)
+                UpdatesMustBeConfirmed = F(2) : ShowWelcomeDialog = F(3) : DatabaseUpdateComplete = F(4)
+            Catch ex As Exception
+                Return False
+            End Try
+            Return True
+        End Function
 
     End Class
 

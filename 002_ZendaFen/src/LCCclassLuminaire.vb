@@ -295,6 +295,8 @@ Partial Public Class LCCclass
             PageCostGrowthComparison = 10
             PageCO2EmmitionDiagrams = 11
             PageLuminaireBallastLossDiagram = 12
+            PageProjectDetails = 13
+            PageNotesSolutionsTypeA = 14
         End Enum
 
         Public Type As PageType
@@ -481,6 +483,11 @@ Partial Public Class LCCclass
         Retail = 1
         GartetorNO = 2
         Bellelio = 3
+        Brisavik = Indoor
+        Gartetor = GartetorNO
+        Thorn = 4
+        Fentalia = 5
+        Instalation = 6
     End Enum
 
 End Class
