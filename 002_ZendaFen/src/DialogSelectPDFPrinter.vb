@@ -5,13 +5,14 @@ Public Class DialogSelectPDFPrinter
     Private Root As LCCclass.Root = FormPrg.Root
     Public OkPressed As Boolean
 #End Region
-    Private Sub Cancel_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Cancel_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         OkPressed = False
         Me.Close()
     End Sub
     Public Function UpdatePrinterList() As Boolean
-        ' Runs on every activation, so the Contains check keeps printers from being listed twice.
+        ' Runs on every activation and showing (Xvfb has no activation), so the Contains check keeps
+        ' printers from being listed twice.
         ' Printers installed meanwhile are appended; removed ones stay listed. The combo box is
         ' sorted, so order stays alphabetical.
         For Each printername As String In PrinterSettings.InstalledPrinters
@@ -26,7 +27,7 @@ Public Class DialogSelectPDFPrinter
             ComboBoxPDFPrinter.Items.Add(PrinterSettings.InstalledPrinters.Item(i).ToString)
         Next
     End Function
-    Private Sub DialogSelectPDFPrinter_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub DialogSelectPDFPrinter_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.VisibleChanged
         UpdatePrinterList()
     End Sub
 

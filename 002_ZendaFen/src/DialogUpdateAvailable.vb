@@ -3,8 +3,7 @@ Public Class DialogUpdateAvailable
     Public UserStarted As Boolean
 
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnUpdateAvailable.Click
-        ' If this throws, the dialog stays open with no result.
-        System.Diagnostics.Process.Start(FormPrg.Root.Translate("[downloadpage]"))
+        FormPrg.OpenDownloadPage()
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

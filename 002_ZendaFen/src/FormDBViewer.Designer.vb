@@ -97,7 +97,7 @@ Partial Class FormDBViewer
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.LabLuminaireName.AutoSize = True
         Me.LabLuminaireName.Location = New System.Drawing.Point(3, 0)
-        Me.LabLuminaireName.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabLuminaireName.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabLuminaireName.Name = "LabLuminaireName"
         Me.LabLuminaireName.Size = New System.Drawing.Size(148, 13)
         Me.LabLuminaireName.TabIndex = 1
@@ -111,7 +111,7 @@ Partial Class FormDBViewer
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.LabArticleNumber.AutoSize = True
         Me.LabArticleNumber.Location = New System.Drawing.Point(157, 0)
-        Me.LabArticleNumber.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabArticleNumber.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabArticleNumber.Name = "LabArticleNumber"
         Me.LabArticleNumber.Size = New System.Drawing.Size(148, 13)
         Me.LabArticleNumber.TabIndex = 3
@@ -135,7 +135,7 @@ Partial Class FormDBViewer
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.LabNumberOfLightSources.AutoSize = True
         Me.LabNumberOfLightSources.Location = New System.Drawing.Point(311, 0)
-        Me.LabNumberOfLightSources.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabNumberOfLightSources.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabNumberOfLightSources.Name = "LabNumberOfLightSources"
         Me.LabNumberOfLightSources.Size = New System.Drawing.Size(148, 13)
         Me.LabNumberOfLightSources.TabIndex = 5
@@ -159,7 +159,7 @@ Partial Class FormDBViewer
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.LabLightSourceWattage.AutoSize = True
         Me.LabLightSourceWattage.Location = New System.Drawing.Point(465, 0)
-        Me.LabLightSourceWattage.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabLightSourceWattage.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabLightSourceWattage.Name = "LabLightSourceWattage"
         Me.LabLightSourceWattage.Size = New System.Drawing.Size(148, 13)
         Me.LabLightSourceWattage.TabIndex = 7
@@ -260,7 +260,7 @@ Partial Class FormDBViewer
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.LabMountingType.AutoSize = True
         Me.LabMountingType.Location = New System.Drawing.Point(619, 0)
-        Me.LabMountingType.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabMountingType.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabMountingType.Name = "LabMountingType"
         Me.LabMountingType.Size = New System.Drawing.Size(148, 13)
         Me.LabMountingType.TabIndex = 8
@@ -427,7 +427,7 @@ Partial Class FormDBViewer
         Me.LabSelLuminaireName.AutoEllipsis = True
         Me.LabSelLuminaireName.AutoSize = True
         Me.LabSelLuminaireName.Location = New System.Drawing.Point(3, 6)
-        Me.LabSelLuminaireName.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabSelLuminaireName.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabSelLuminaireName.Name = "LabSelLuminaireName"
         Me.LabSelLuminaireName.Size = New System.Drawing.Size(81, 13)
         Me.LabSelLuminaireName.TabIndex = 8
@@ -440,7 +440,7 @@ Partial Class FormDBViewer
         Me.LabSelArticleNumber.AutoEllipsis = True
         Me.LabSelArticleNumber.AutoSize = True
         Me.LabSelArticleNumber.Location = New System.Drawing.Point(3, 31)
-        Me.LabSelArticleNumber.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabSelArticleNumber.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabSelArticleNumber.Name = "LabSelArticleNumber"
         Me.LabSelArticleNumber.Size = New System.Drawing.Size(54, 13)
         Me.LabSelArticleNumber.TabIndex = 9
@@ -453,7 +453,7 @@ Partial Class FormDBViewer
         Me.LabSelMountingType.AutoEllipsis = True
         Me.LabSelMountingType.AutoSize = True
         Me.LabSelMountingType.Location = New System.Drawing.Point(3, 56)
-        Me.LabSelMountingType.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabSelMountingType.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabSelMountingType.Name = "LabSelMountingType"
         Me.LabSelMountingType.Size = New System.Drawing.Size(74, 13)
         Me.LabSelMountingType.TabIndex = 12
@@ -466,7 +466,7 @@ Partial Class FormDBViewer
         Me.LabSelNumberOfLightSources.AutoEllipsis = True
         Me.LabSelNumberOfLightSources.AutoSize = True
         Me.LabSelNumberOfLightSources.Location = New System.Drawing.Point(433, 6)
-        Me.LabSelNumberOfLightSources.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabSelNumberOfLightSources.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabSelNumberOfLightSources.Name = "LabSelNumberOfLightSources"
         Me.LabSelNumberOfLightSources.Size = New System.Drawing.Size(144, 13)
         Me.LabSelNumberOfLightSources.TabIndex = 10
@@ -479,7 +479,7 @@ Partial Class FormDBViewer
         Me.LabSelLightSourceWattage.AutoEllipsis = True
         Me.LabSelLightSourceWattage.AutoSize = True
         Me.LabSelLightSourceWattage.Location = New System.Drawing.Point(433, 31)
-        Me.LabSelLightSourceWattage.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabSelLightSourceWattage.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabSelLightSourceWattage.Name = "LabSelLightSourceWattage"
         Me.LabSelLightSourceWattage.Size = New System.Drawing.Size(106, 13)
         Me.LabSelLightSourceWattage.TabIndex = 11
@@ -492,7 +492,7 @@ Partial Class FormDBViewer
         Me.LabSelTotalLoad.AutoEllipsis = True
         Me.LabSelTotalLoad.AutoSize = True
         Me.LabSelTotalLoad.Location = New System.Drawing.Point(433, 56)
-        Me.LabSelTotalLoad.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabSelTotalLoad.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabSelTotalLoad.Name = "LabSelTotalLoad"
         Me.LabSelTotalLoad.Size = New System.Drawing.Size(139, 13)
         Me.LabSelTotalLoad.TabIndex = 13
@@ -505,7 +505,7 @@ Partial Class FormDBViewer
         Me.LabSelParasiticPower.AutoEllipsis = True
         Me.LabSelParasiticPower.AutoSize = True
         Me.LabSelParasiticPower.Location = New System.Drawing.Point(433, 81)
-        Me.LabSelParasiticPower.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabSelParasiticPower.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabSelParasiticPower.Name = "LabSelParasiticPower"
         Me.LabSelParasiticPower.Size = New System.Drawing.Size(79, 13)
         Me.LabSelParasiticPower.TabIndex = 16
@@ -518,7 +518,7 @@ Partial Class FormDBViewer
         Me.LabSelLightSourceType.AutoEllipsis = True
         Me.LabSelLightSourceType.AutoSize = True
         Me.LabSelLightSourceType.Location = New System.Drawing.Point(218, 6)
-        Me.LabSelLightSourceType.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabSelLightSourceType.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabSelLightSourceType.Name = "LabSelLightSourceType"
         Me.LabSelLightSourceType.Size = New System.Drawing.Size(88, 13)
         Me.LabSelLightSourceType.TabIndex = 14
@@ -531,7 +531,7 @@ Partial Class FormDBViewer
         Me.LabSelLightSourceLifeTime.AutoEllipsis = True
         Me.LabSelLightSourceLifeTime.AutoSize = True
         Me.LabSelLightSourceLifeTime.Location = New System.Drawing.Point(218, 31)
-        Me.LabSelLightSourceLifeTime.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabSelLightSourceLifeTime.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabSelLightSourceLifeTime.Name = "LabSelLightSourceLifeTime"
         Me.LabSelLightSourceLifeTime.Size = New System.Drawing.Size(103, 13)
         Me.LabSelLightSourceLifeTime.TabIndex = 15
@@ -544,7 +544,7 @@ Partial Class FormDBViewer
         Me.LabSelBallastChanges.AutoEllipsis = True
         Me.LabSelBallastChanges.AutoSize = True
         Me.LabSelBallastChanges.Location = New System.Drawing.Point(218, 56)
-        Me.LabSelBallastChanges.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabSelBallastChanges.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabSelBallastChanges.Name = "LabSelBallastChanges"
         Me.LabSelBallastChanges.Size = New System.Drawing.Size(99, 13)
         Me.LabSelBallastChanges.TabIndex = 17
@@ -557,7 +557,7 @@ Partial Class FormDBViewer
         Me.LabSelBallastLifeTime.AutoEllipsis = True
         Me.LabSelBallastLifeTime.AutoSize = True
         Me.LabSelBallastLifeTime.Location = New System.Drawing.Point(218, 81)
-        Me.LabSelBallastLifeTime.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabSelBallastLifeTime.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabSelBallastLifeTime.Name = "LabSelBallastLifeTime"
         Me.LabSelBallastLifeTime.Size = New System.Drawing.Size(146, 13)
         Me.LabSelBallastLifeTime.TabIndex = 18
@@ -572,7 +572,7 @@ Partial Class FormDBViewer
         Me.LabNameValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabNameValue.Location = New System.Drawing.Point(159, 6)
         Me.LabNameValue.Margin = New System.Windows.Forms.Padding(3, 0, 6, 0)
-        Me.LabNameValue.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabNameValue.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabNameValue.MinimumSize = New System.Drawing.Size(50, 13)
         Me.LabNameValue.Name = "LabNameValue"
         Me.LabNameValue.Size = New System.Drawing.Size(50, 13)
@@ -587,7 +587,7 @@ Partial Class FormDBViewer
         Me.LabArticleNumberValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabArticleNumberValue.Location = New System.Drawing.Point(159, 31)
         Me.LabArticleNumberValue.Margin = New System.Windows.Forms.Padding(3, 0, 6, 0)
-        Me.LabArticleNumberValue.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabArticleNumberValue.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabArticleNumberValue.MinimumSize = New System.Drawing.Size(50, 13)
         Me.LabArticleNumberValue.Name = "LabArticleNumberValue"
         Me.LabArticleNumberValue.Size = New System.Drawing.Size(50, 13)
@@ -602,7 +602,7 @@ Partial Class FormDBViewer
         Me.LabMountingTypeValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabMountingTypeValue.Location = New System.Drawing.Point(159, 56)
         Me.LabMountingTypeValue.Margin = New System.Windows.Forms.Padding(3, 0, 6, 0)
-        Me.LabMountingTypeValue.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabMountingTypeValue.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabMountingTypeValue.MinimumSize = New System.Drawing.Size(50, 13)
         Me.LabMountingTypeValue.Name = "LabMountingTypeValue"
         Me.LabMountingTypeValue.Size = New System.Drawing.Size(50, 13)
@@ -617,7 +617,7 @@ Partial Class FormDBViewer
         Me.LabLightSourceTypeValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabLightSourceTypeValue.Location = New System.Drawing.Point(374, 6)
         Me.LabLightSourceTypeValue.Margin = New System.Windows.Forms.Padding(3, 0, 6, 0)
-        Me.LabLightSourceTypeValue.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabLightSourceTypeValue.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabLightSourceTypeValue.MinimumSize = New System.Drawing.Size(50, 13)
         Me.LabLightSourceTypeValue.Name = "LabLightSourceTypeValue"
         Me.LabLightSourceTypeValue.Size = New System.Drawing.Size(50, 13)
@@ -632,7 +632,7 @@ Partial Class FormDBViewer
         Me.LabLightSourceLifeTimeValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabLightSourceLifeTimeValue.Location = New System.Drawing.Point(374, 31)
         Me.LabLightSourceLifeTimeValue.Margin = New System.Windows.Forms.Padding(3, 0, 6, 0)
-        Me.LabLightSourceLifeTimeValue.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabLightSourceLifeTimeValue.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabLightSourceLifeTimeValue.MinimumSize = New System.Drawing.Size(50, 13)
         Me.LabLightSourceLifeTimeValue.Name = "LabLightSourceLifeTimeValue"
         Me.LabLightSourceLifeTimeValue.Size = New System.Drawing.Size(50, 13)
@@ -647,7 +647,7 @@ Partial Class FormDBViewer
         Me.LabBallastChangesValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabBallastChangesValue.Location = New System.Drawing.Point(374, 56)
         Me.LabBallastChangesValue.Margin = New System.Windows.Forms.Padding(3, 0, 6, 0)
-        Me.LabBallastChangesValue.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabBallastChangesValue.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabBallastChangesValue.MinimumSize = New System.Drawing.Size(50, 13)
         Me.LabBallastChangesValue.Name = "LabBallastChangesValue"
         Me.LabBallastChangesValue.Size = New System.Drawing.Size(50, 13)
@@ -662,7 +662,7 @@ Partial Class FormDBViewer
         Me.LabBallastLifeTimeValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabBallastLifeTimeValue.Location = New System.Drawing.Point(374, 81)
         Me.LabBallastLifeTimeValue.Margin = New System.Windows.Forms.Padding(3, 0, 6, 0)
-        Me.LabBallastLifeTimeValue.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabBallastLifeTimeValue.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabBallastLifeTimeValue.MinimumSize = New System.Drawing.Size(50, 13)
         Me.LabBallastLifeTimeValue.Name = "LabBallastLifeTimeValue"
         Me.LabBallastLifeTimeValue.Size = New System.Drawing.Size(50, 13)
@@ -677,7 +677,7 @@ Partial Class FormDBViewer
         Me.LabNumberOfLightSourcesValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabNumberOfLightSourcesValue.Location = New System.Drawing.Point(589, 6)
         Me.LabNumberOfLightSourcesValue.Margin = New System.Windows.Forms.Padding(3, 0, 6, 0)
-        Me.LabNumberOfLightSourcesValue.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabNumberOfLightSourcesValue.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabNumberOfLightSourcesValue.MinimumSize = New System.Drawing.Size(50, 13)
         Me.LabNumberOfLightSourcesValue.Name = "LabNumberOfLightSourcesValue"
         Me.LabNumberOfLightSourcesValue.Size = New System.Drawing.Size(50, 13)
@@ -692,7 +692,7 @@ Partial Class FormDBViewer
         Me.LabLightSourceWattageValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabLightSourceWattageValue.Location = New System.Drawing.Point(589, 31)
         Me.LabLightSourceWattageValue.Margin = New System.Windows.Forms.Padding(3, 0, 6, 0)
-        Me.LabLightSourceWattageValue.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabLightSourceWattageValue.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabLightSourceWattageValue.MinimumSize = New System.Drawing.Size(50, 13)
         Me.LabLightSourceWattageValue.Name = "LabLightSourceWattageValue"
         Me.LabLightSourceWattageValue.Size = New System.Drawing.Size(50, 13)
@@ -707,7 +707,7 @@ Partial Class FormDBViewer
         Me.LabTotalLoadValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabTotalLoadValue.Location = New System.Drawing.Point(589, 56)
         Me.LabTotalLoadValue.Margin = New System.Windows.Forms.Padding(3, 0, 6, 0)
-        Me.LabTotalLoadValue.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabTotalLoadValue.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabTotalLoadValue.MinimumSize = New System.Drawing.Size(50, 13)
         Me.LabTotalLoadValue.Name = "LabTotalLoadValue"
         Me.LabTotalLoadValue.Size = New System.Drawing.Size(50, 13)
@@ -722,7 +722,7 @@ Partial Class FormDBViewer
         Me.LabParasiticPowerValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabParasiticPowerValue.Location = New System.Drawing.Point(589, 81)
         Me.LabParasiticPowerValue.Margin = New System.Windows.Forms.Padding(3, 0, 6, 0)
-        Me.LabParasiticPowerValue.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabParasiticPowerValue.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabParasiticPowerValue.MinimumSize = New System.Drawing.Size(50, 13)
         Me.LabParasiticPowerValue.Name = "LabParasiticPowerValue"
         Me.LabParasiticPowerValue.Size = New System.Drawing.Size(50, 13)
@@ -754,7 +754,7 @@ Partial Class FormDBViewer
         Me.LabLightSourceIncluded.AutoEllipsis = True
         Me.LabLightSourceIncluded.AutoSize = True
         Me.LabLightSourceIncluded.Location = New System.Drawing.Point(3, 81)
-        Me.LabLightSourceIncluded.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabLightSourceIncluded.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabLightSourceIncluded.Name = "LabLightSourceIncluded"
         Me.LabLightSourceIncluded.Size = New System.Drawing.Size(108, 13)
         Me.LabLightSourceIncluded.TabIndex = 30
@@ -769,7 +769,7 @@ Partial Class FormDBViewer
         Me.LabLightSourceIncludedValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabLightSourceIncludedValue.Location = New System.Drawing.Point(159, 81)
         Me.LabLightSourceIncludedValue.Margin = New System.Windows.Forms.Padding(3, 0, 6, 0)
-        Me.LabLightSourceIncludedValue.MaximumSize = New System.Drawing.Size(0, 13)
+        Me.LabLightSourceIncludedValue.MaximumSize = New System.Drawing.Size(0, 17)
         Me.LabLightSourceIncludedValue.MinimumSize = New System.Drawing.Size(50, 13)
         Me.LabLightSourceIncludedValue.Name = "LabLightSourceIncludedValue"
         Me.LabLightSourceIncludedValue.Size = New System.Drawing.Size(50, 13)

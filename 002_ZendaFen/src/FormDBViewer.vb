@@ -1,8 +1,6 @@
 Imports System.ComponentModel
 Public Class FormDBViewer
 
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
-
     Private Root As LCCclass.Root
     Private myRegEx As System.Text.RegularExpressions.Regex
 
@@ -106,7 +104,7 @@ Public Class FormDBViewer
         ' This repeats for as long as the lock lasts.
         If FormPrg.Updater.LockedFilePath = FilePath Then
             'File is being updated
-            Sleep(1000) 'Wait for critical section is done
+            Threading.Thread.Sleep(1000) 'Wait for critical section is done
             Return LoadDB(FilePath)
         End If
 

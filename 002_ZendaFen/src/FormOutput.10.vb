@@ -111,7 +111,7 @@ Partial Public Class FormOutput
             ' Every child node of the solution's tree node is expected to hold a Luminaire in its
             ' Tag.
             Luminaire = Solution.Node.Nodes.Item(i).Tag
-            e.Graphics.DrawString(Luminaire.ToString(False), FontValue, Brushes.Black, LuminaireDetailedPosition, FormatHeading)
+            e.Graphics.DrawString(Luminaire.NodeName(False), FontValue, Brushes.Black, LuminaireDetailedPosition, FormatHeading)
             WriteColumnValue(FormatValue(Luminaire.NumberOfLuminairesAsValue.ValueAsDouble, "", False, -1, 0, True, "", ""), 0, New RectangleF(LuminaireDetailedPosition.Right, LuminaireDetailedPosition.Y, OffsetBetweenColumns, LuminaireDetailedPosition.Height), Brushes.Black, e, FontValue)
             ' Yearly energy is load times usage percent times operating hours times count; for
             ' example 36 load, 80 percent, 4000 hours and 10 luminaires give 36 * 0.8 * 4000 * 10
@@ -140,6 +140,12 @@ Partial Public Class FormOutput
         If PageHeadsToShow.Count > 0 And PageHeadsToShow.Count > CurrentPageHead Then
             'Update Printer Settings
             If CurrentPageHead = 0 Then Root.UpdatePrinterSettings(e)
+            ' On paper the pages are drawn in 1/100 inch as points scaled by 0.72: Mono's PostScript
+            ' graphics place text in points whatever the page unit, and ignore PageScale.
+            If TypeOf OutputDoc.PrintController Is System.Drawing.Printing.StandardPrintController Then
+                e.Graphics.PageUnit = GraphicsUnit.Point
+                e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
+            End If
 
             Dim CurrentHead As LCCclass.PageHead = PageHeadsToShow(CurrentPageHead)
             Dim ProjectClass As LCCclass.Project = Root.Project
@@ -359,7 +365,7 @@ Partial Public Class FormOutput
                         If Page.Type = LCCclass.PageHead.PageType.PageWattagePerAreaAndVolumeComparison Then Continue For
                     End If
                     Dim mtvsaS2 As TreeNode = Page.CreateTreeNode
-                    mtvsaS2.ImageKey = 0
+                    mtvsaS2.ImageIndex = 0
                     mtvsaS2.SelectedImageIndex = 0
                     TreePages.Nodes.Add(mtvsaS2)
                 Next

@@ -46,6 +46,8 @@ Partial Public Class FormOutput
             OutputDoc.PrinterSettings.PrinterName = Root.PDFPrinter
             OutputDoc.PrinterSettings.DefaultPageSettings.Margins = Root.PageMargins
 
+            ' Under Mono the preview leaves its own controller on the document; this one prints.
+            OutputDoc.PrintController = New StandardPrintController
             Try
                 OutputDoc.Print()
             Catch expException As Exception
@@ -79,6 +81,8 @@ Partial Public Class FormOutput
 
             CurrentPageHead = 0 ' First page
 
+            ' Under Mono the preview leaves its own controller on the document; this one prints.
+            OutputDoc.PrintController = New StandardPrintController
             Try
                 OutputDoc.Print()
             Catch expException As Exception
@@ -96,18 +100,18 @@ Partial Public Class FormOutput
 
 #Region " Print preview: Zoom "
 
-    Private Sub ComboBoxZoom_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxZoom.SelectedIndexChanged
+    Private Sub ComboBoxZoom_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxZoom.SelectedIndexChanged, ComboBoxZoom.TextChanged
 
         Dim sZoom As String
 
         If ComboBoxZoom.Text <> "" Then
-            ' Removes the percent sign
-            sZoom = ComboBoxZoom.Text.Remove(ComboBoxZoom.Text.Length - 1, 1)
+            ' Removes the percent sign, if typed
+            sZoom = ComboBoxZoom.Text.TrimEnd("%"c)
             ' Text that is not numeric after the sign is removed leaves the zoom and the stored
             ' setting unchanged.
             If IsNumeric(sZoom) Then
                 PrintPreviewOutput.Zoom = CDbl(sZoom) / 100
-                ' The zoom is stored with its percent sign, in the same form the combo box shows.
+                ' The zoom is stored as the combo box shows it.
                 Root.OutputZoom = ComboBoxZoom.Text
             End If
         End If
@@ -190,7 +194,8 @@ Partial Public Class FormOutput
             ' document.
             Root.PageMargins = PageSetupDialog1.PageSettings.Margins
 
-            ' The preview is redrawn so it shows the new margins.
+            ' The preview is redrawn from the first page so it shows the new margins.
+            CurrentPageHead = 0
             PrintPreviewOutput.InvalidatePreview()
 
             Select Case TabPagesSelection.SelectedIndex
@@ -233,6 +238,8 @@ Partial Public Class FormOutput
 
             CurrentPageHead = 0 ' First page
 
+            ' Under Mono the preview leaves its own controller on the document; this one prints.
+            OutputDoc.PrintController = New StandardPrintController
             Try
                 OutputDoc.Print()
             Catch expException As Exception
@@ -264,6 +271,8 @@ Partial Public Class FormOutput
             OutputDoc.PrinterSettings.PrinterName = Root.PDFPrinter
             OutputDoc.PrinterSettings.DefaultPageSettings.Margins = Root.PageMargins
 
+            ' Under Mono the preview leaves its own controller on the document; this one prints.
+            OutputDoc.PrintController = New StandardPrintController
             Try
                 OutputDoc.Print()
             Catch expException As Exception

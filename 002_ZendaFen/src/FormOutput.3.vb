@@ -195,11 +195,11 @@ Partial Public Class FormOutput
                     End If
 
                     ' Walks left from the decimal char in steps of three and inserts a space
-                    ' before each group; InsertPos must stay above 0 so no space leads the text.
-                    ' Example: "1234567.5" becomes "1 234 567.5".
+                    ' before each group; InsertPos must stay above 0 (1 after a minus sign) so no
+                    ' space leads the number. Example: "1234567.5" becomes "1 234 567.5".
                     Dim InsertPos As Integer = CharPos - 3
 
-                    While InsertPos > 0
+                    While InsertPos > If(Value < 0, 1, 0)
                         ReturnVal(0) = ReturnVal(0).Insert(InsertPos, " ")
                         InsertPos -= 3
 

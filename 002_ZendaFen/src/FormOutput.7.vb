@@ -667,7 +667,7 @@ Partial Public Class FormOutput
         End If
         'Present maintenance cost
         e.Graphics.DrawString(Translate("Present maintenance cost"), Me.FontHeading3, Me.BrushMaintenance, New RectangleF(LabelPos, New SizeF(LargeLabelSize.Width, Me.LineHeight)), Me.FormatHeading)
-        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentMaintenanceCost(Double.NaN) / Luminaire.PresentMaintenanceFactor(Double.NaN), Project.UnitCurrency.Text), unitwidth, New  _
+        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentMaintenanceCost(Double.NaN) / Luminaire.NumberOfLuminairesAsValue.ValueAsDouble, Project.UnitCurrency.Text), unitwidth, New  _
         RectangleF(New PointF(LabelPos.X + ColumnStart1, LabelPos.Y), LabelSize), Brushes.Black, e, Me.FontValue)
         Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentMaintenanceCost(Double.NaN), Project.UnitCurrency.Text), unitwidth, New  _
         RectangleF(New PointF(LabelPos.X + ColumnStart2, LabelPos.Y), LabelSize), Me.BrushMaintenance, e, Me.FontValue)

@@ -259,7 +259,7 @@ Partial Public Class FormOutput
         Dim SolutionGridArea As New Drawing.SizeF(Math.Round((PageArea.Width - Co2DiagramArea.Width) / ValidSolutionList.Count), 20)
 
         Location.X = PageArea.X
-        Location.Y = PageArea.X + BarSize.Height + 180
+        Location.Y = PageArea.Y + BarSize.Height + 180
 
         Dim CurrentLocation = New Drawing.Point(Math.Round(Location.X), Math.Round(Location.Y))
 

@@ -168,7 +168,7 @@ Partial Public Class FormOutput
             Cell.Y += 30
             ' The existing solution is the baseline, so it has no pay-off time and shows a dash.
             If Solution.Existing Then
-                WriteColumnValue(FormatValue(0, Project.UnitCurrency.Text, False, 1, 0, True, "-", ""), UnitWidth, New RectangleF(Cell, New SizeF(RowSize.Width, LineHeight)), Brushes.Black, e, FontHeading3)
+                WriteColumnValue(FormatValue(0, Root.Translate("year"), False, 1, 0, True, "-", ""), UnitWidth, New RectangleF(Cell, New SizeF(RowSize.Width, LineHeight)), Brushes.Black, e, FontHeading3)
             Else
                 ' Pay-off years equal the extra investment divided by the yearly saving. For
                 ' example, existing 2000 invested at 3000/year and new 10000 at 1000/year give
@@ -178,7 +178,7 @@ Partial Public Class FormOutput
                 ' Any negative quotient, whatever the signs of its parts, is replaced by NaN
                 ' before formatting.
                 If PayOff < 0 Then PayOff = Double.NaN
-                WriteColumnValue(FormatValue(PayOff, Project.UnitCurrency.Text, False, 1, 0, True, "", ""), UnitWidth, New RectangleF(Cell, New SizeF(RowSize.Width, LineHeight)), Brushes.Black, e, FontHeading3)
+                WriteColumnValue(FormatValue(PayOff, Root.Translate("year"), False, 1, 0, True, "", ""), UnitWidth, New RectangleF(Cell, New SizeF(RowSize.Width, LineHeight)), Brushes.Black, e, FontHeading3)
             End If
             Cell.Y += 30
         Next

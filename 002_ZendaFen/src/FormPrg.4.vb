@@ -242,10 +242,8 @@ Partial Public Class FormPrg
     Public Function setOpenSaveFolder(ByVal Path As String)
         ' An empty path returns False and leaves both dialogs' folders unchanged.
         If Path.Length > 0 Then
-            ' Path is a file path, and the folder is everything before its last backslash, so
-            ' "C:\x\a.lcc" gives "C:\x". A non-empty path with no backslash makes Substring throw,
-            ' because LastIndexOf returns -1.
-            OpenFileDialog1.InitialDirectory = Path.Substring(0, Path.LastIndexOf("\"))
+            ' Path is a file path and the folder is its directory, so "C:\x\a.lcc" gives "C:\x".
+            OpenFileDialog1.InitialDirectory = IO.Path.GetDirectoryName(Path)
             SaveFileDialog1.InitialDirectory = OpenFileDialog1.InitialDirectory
 
             Return True

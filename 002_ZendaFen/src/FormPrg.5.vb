@@ -209,10 +209,12 @@ Partial Public Class FormPrg
                     Dim p As New LCCclass.Root.OpenProject(Root)
                     p.Open(lccPath)
 
-                    projTree.Nodes.Add(Root.Project.Node)
-                    SetFormState(True)
-                    setOpenSaveFolder(lccPath)
-                    Root.AddRecentProject(OpenRecentToolStripMenuItem) = Root.Project.FilePath
+                    If p.SuccessfulOpen = True Then
+                        projTree.Nodes.Add(Root.Project.Node)
+                        SetFormState(True)
+                        setOpenSaveFolder(lccPath)
+                        Root.AddRecentProject(OpenRecentToolStripMenuItem) = Root.Project.FilePath
+                    End If
                 End If
             Else
                 MessageBox.Show(Root.Translate("Project file not found. Please select Open file in the File menu."), Root.ProgramTitleShort)
@@ -377,7 +379,7 @@ Partial Public Class FormPrg
                 Dim recentProjectPath As String = ClickedDropDownItem.Tag
                 ' The clicked entry is always removed, so a path whose file no longer exists drops
                 ' out of the menu.
-                OpenRecentToolStripMenuItem.DropDownItems.Remove(ClickedDropDownItem)
+                Root.RemoveRecentProject(OpenRecentToolStripMenuItem, recentProjectPath)
 
                 If File.Exists(recentProjectPath) = True Then
                     'Open project
@@ -437,7 +439,7 @@ Partial Public Class FormPrg
 
     Private Sub MenuProjTreeProject_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MenuProjTreeProject.Opening
         ' Paste is offered only when the copied node is a solution, at level 1.
-        If CopiedNode.Level = 1 Then
+        If CopiedNode IsNot Nothing AndAlso CopiedNode.Level = 1 Then
             PasteLuminaireSolutionToolStripMenuItem.Enabled = True
         Else
             PasteLuminaireSolutionToolStripMenuItem.Enabled = False

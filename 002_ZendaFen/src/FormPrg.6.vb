@@ -302,7 +302,7 @@ Partial Public Class FormPrg
     ''' cannot be pasted under a solution.
     ''' </summary>
     Private Sub MenuProjTreeSolution_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MenuProjTreeSolution.Opening
-        If CopiedNode.Level = 2 Then
+        If CopiedNode IsNot Nothing AndAlso CopiedNode.Level = 2 Then
             PasteLuminaireToolStripMenuItem.Enabled = True
         Else
             PasteLuminaireToolStripMenuItem.Enabled = False

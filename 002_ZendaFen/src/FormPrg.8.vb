@@ -26,7 +26,7 @@ Partial Public Class FormPrg
             If CurVal <> ComboUnitCurrency.Text Then
                 CurVal = ComboUnitCurrency.Text
                 If Root.EnergyPrices.ContainsKey(ComboUnitCurrency.Text.ToUpper) Then
-                    If Root.EnergyPrices(ComboUnitCurrency.Text.ToUpper) <> ComboUnitCurrency.Text Then
+                    If Root.EnergyPrices(ComboUnitCurrency.Text.ToUpper) <> TextEnergyCost.Text Then
                         If MessageBox.Show(Root.Translate("Would you like to change the energy price to the default value?"), Root.ProgramTitleShort, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                             TextEnergyCost.Text = Root.EnergyPrices(ComboUnitCurrency.Text.ToUpper)
                         End If
@@ -203,6 +203,8 @@ Partial Public Class FormPrg
                 StatusText = Root.Translate("A program update is available.")
                 HighLightText = True
                 BackgroundWorkerUpdater.ReportProgress(0, New ProgressMessage(StatusText, HighLightText))
+                ' RunWorkerCompleted then shows DialogUpdateAvailable; RunUpdate passes True when the user asked for the check.
+                e.Result = CBool(e.Argument)
             Else
                 If Not Updater.IsValidServer Then
                     StatusText = Root.Translate("An update is available, but the server could not be verified. Click here to continue.")
@@ -340,8 +342,12 @@ Partial Public Class FormPrg
     End Sub
 
     Private Sub BackgroundWorkerDBUpdater_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorkerUpdater.RunWorkerCompleted
-        If FormOptions.Visible Then
+        If FormOptions.Visible And Updater.UpdateStatus = Updater.UpdateStatusOptions.UpdateAvaliable Then
             FormOptions.BtnCheckForUpdates.Text = Root.Translate("Install updates")
+        End If
+        If e.Error Is Nothing AndAlso TypeOf e.Result Is Boolean Then
+            DialogUpdateAvailable.UserStarted = e.Result
+            DialogUpdateAvailable.ShowDialog()
         End If
     End Sub
 
@@ -349,9 +355,9 @@ Partial Public Class FormPrg
         If LastMyDatabaseUpdate.AddSeconds(5) < Now() Then
             Dim MyDatabaseItem As New LCCclass.Root.MyDatabaseItem(Root.MyDatabasePath, Root)
             CreateLuminaireFromMyDatabaseToolStripMenuItem.DropDownItems.Clear()
-            While MyDatabaseItem.Item.DropDownItems.Count > 0
-                CreateLuminaireFromMyDatabaseToolStripMenuItem.DropDownItems.Add(MyDatabaseItem.Item.DropDownItems.Item(0))
-            End While
+            For Each Item As ToolStripItem In MyDatabaseItem.Item.DropDownItems.Cast(Of ToolStripItem).ToArray
+                CreateLuminaireFromMyDatabaseToolStripMenuItem.DropDownItems.Add(Item)
+            Next
         End If
     End Sub
 
@@ -380,11 +386,11 @@ Partial Public Class FormPrg
             Case "EditDatabase"
                 'Opens the folder. If the folder is deleted, then it will be created
                 If IO.Directory.Exists(Root.MyDatabasePath) = True Then
-                    Process.Start(Root.MyDatabasePath)
+                    Process.Start(If(IO.Path.DirectorySeparatorChar = "\"c, "explorer.exe", "xdg-open"), """" & Root.MyDatabasePath & """")
                 Else
                     Try
                         IO.Directory.CreateDirectory(Root.MyDatabasePath)
-                        Process.Start(Root.MyDatabasePath)
+                        Process.Start(If(IO.Path.DirectorySeparatorChar = "\"c, "explorer.exe", "xdg-open"), """" & Root.MyDatabasePath & """")
                     Catch ex As Exception
                         ErrorMessage.ShowDialog(Root.Translate("The database folder could not be created."), Root.Translate("File write permission error."), True)
                         Exit Sub
@@ -449,8 +455,9 @@ Partial Public Class FormPrg
                 Updater.InstallProgramUpdates = True
             Else
                 Updater.UpdatesMustBeConfirmed = Root.UpdatesMustBeConfirmed
+                Updater.InstallProgramUpdates = Not Root.UpdatesMustBeConfirmed
             End If
-            BackgroundWorkerUpdater.RunWorkerAsync()
+            BackgroundWorkerUpdater.RunWorkerAsync(True)
         End If
     End Function
 
@@ -515,7 +522,16 @@ Partial Public Class FormPrg
     End Sub
 
     Private Sub ToolStripMenuItemOpenManualUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemOpenManualUpdate.Click
-        Process.Start(Root.Translate("[downloadpage]"))
+        OpenDownloadPage()
+    End Sub
+
+    Public Sub OpenDownloadPage()
+        Try
+            Process.Start(Root.Translate("[downloadpage]"))
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Mono 6.8 throws here instead of handing the address to xdg-open itself.
+            Process.Start("xdg-open", Root.Translate("[downloadpage]"))
+        End Try
     End Sub
 
     Private Sub CheckLightSourceIncluded_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckLightSourceCostIncluded.CheckedChanged

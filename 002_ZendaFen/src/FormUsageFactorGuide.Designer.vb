@@ -127,9 +127,9 @@ Partial Class FormUsageFactorGuide
         '
         Me.LabUsageFactorValue.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.LabUsageFactorValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabUsageFactorValue.Location = New System.Drawing.Point(425, 74)
+        Me.LabUsageFactorValue.Location = New System.Drawing.Point(425, 70)
         Me.LabUsageFactorValue.Name = "LabUsageFactorValue"
-        Me.LabUsageFactorValue.Size = New System.Drawing.Size(95, 28)
+        Me.LabUsageFactorValue.Size = New System.Drawing.Size(95, 32)
         Me.LabUsageFactorValue.TabIndex = 3
         Me.LabUsageFactorValue.Tag = ""
         Me.LabUsageFactorValue.Text = "100%"

@@ -147,7 +147,7 @@ Public Class FormWelcome
 				MessageBox.Show(Root.Translate("Project file not found. Please select Open file in the File menu."), Root.ProgramTitleShort)
 				' A missing last project is removed from the recent menu, so the next entry
 				' becomes item 0.
-				FormPrg.OpenRecentToolStripMenuItem.DropDownItems.RemoveAt(0)
+				Root.RemoveRecentProject(FormPrg.OpenRecentToolStripMenuItem, FormPrg.OpenRecentToolStripMenuItem.DropDownItems(0).Tag)
 			End If
 		End If
 		Me.Close()

@@ -72,6 +72,7 @@ Partial Public Class LCCclass
                 ProjectFile.XmlResolver = Nothing
                 ProjectFile.Load(FilePath)
                 SuccessfulOpen = True
+                AllValuesLoaded = True
                 If NodeExists(ProjectFile, "root") Then
                     Dim ProjectRoot As Xml.XmlElement = ProjectFile("root")
                     If NodeExists(ProjectRoot, "project") Then

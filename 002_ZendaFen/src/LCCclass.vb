@@ -535,7 +535,7 @@ Partial Public Class LCCclass
         ''' <summary>The user's "My luminaires" folder of .lccl files.</summary>
         Public ReadOnly Property MyDatabasePath() As String
             Get
-                Return ProgramUserPath & "\My luminaires"
+                Return Path.Combine(ProgramUserPath, "My luminaires").Replace("\", Path.DirectorySeparatorChar)
             End Get
         End Property
 
