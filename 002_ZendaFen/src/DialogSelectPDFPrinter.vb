@@ -60,7 +60,7 @@ Public Class DialogSelectPDFPrinter
     End Sub
 
     Private Sub LinkLabdoPDF_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabdoPDF.LinkClicked
-        System.Diagnostics.Process.Start("www.dopdf.com")
+        Root.OpenWithDesktop("www.dopdf.com")
         LinkLabdoPDF.LinkVisited = True
     End Sub
 End Class

@@ -3,7 +3,7 @@ Public Class DialogUpdateAvailable
     Public UserStarted As Boolean
 
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnUpdateAvailable.Click
-        FormPrg.OpenDownloadPage()
+        FormPrg.Root.OpenWithDesktop(FormPrg.Root.Translate("[downloadpage]"))
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

@@ -92,7 +92,7 @@ Public Class ErrorMessage
     Private Sub LinkLabWWW_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabWWW.LinkClicked
         ' This literal matches the designer Tag and Text of LinkLabWWW. Keep them in step, or the
         ' link opens a different address from the one it shows.
-        Process.Start(Root.Translate("www.brisavik.com"))
+        Root.OpenWithDesktop(Root.Translate("www.brisavik.com"))
     End Sub
 
     '----------------------------------------------------------------------------------------------------------------------------------------
@@ -100,7 +100,7 @@ Public Class ErrorMessage
 
     Private Sub LinkLabEMail_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabEMail.LinkClicked
         ' The mailto: prefix makes the shell open the default mail program rather than a web page.
-        Process.Start("mailto:" & Root.Translate("lcc@brisavik.co.uk"))
+        Root.OpenWithDesktop("mailto:" & Root.Translate("lcc@brisavik.co.uk"))
     End Sub
 
 End Class

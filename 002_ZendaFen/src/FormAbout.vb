@@ -65,7 +65,7 @@ Public Class FormAbout
 
         ' The link opens whatever text is displayed, so each company's link text set in Load must
         ' stay a usable web address.
-        Process.Start(Me.LinkBrisavik.Text)
+        Root.OpenWithDesktop(Me.LinkBrisavik.Text)
         Me.LinkBrisavik.LinkVisited = True
 
     End Sub

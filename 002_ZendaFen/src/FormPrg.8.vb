@@ -123,10 +123,10 @@ Partial Public Class FormPrg
         Dim tmpAdr As String = Root.Translate("[Read more about HF ballast]")
         If tmpAdr = "[Read more about HF ballast]" Then
             If MessageBox.Show(Root.Translate("The information is not available in the selected language. Would you like to read it in English?"), Root.ProgramTitleShort, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
-                Process.Start("http://www.brisavik.example/products/technical-info/documents/BRISAVIK_HF-info_UK.pdf?s")
+                Root.OpenWithDesktop("http://www.brisavik.example/products/technical-info/documents/BRISAVIK_HF-info_UK.pdf?s")
             End If
         Else
-            Process.Start(tmpAdr)
+            Root.OpenWithDesktop(tmpAdr)
         End If
     End Sub
     Private Sub BtnUnitSaveAsDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUnitSaveAsDefault.Click
@@ -136,7 +136,7 @@ Partial Public Class FormPrg
 
     Private Sub SendFeedbackToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendFeedbackToolStripMenuItem.Click
         'Opens default mail client and creates new mail draft
-        Process.Start("mailto:" & Root.Translate("lcc@brisavik.example"))
+        Root.OpenWithDesktop("mailto:" & Root.Translate("lcc@brisavik.example"))
     End Sub
     Private Sub NewEmptyLuminaireToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewEmptyLuminaireToolStripMenuItem.Click
         Dim newNode As TreeNode
@@ -386,11 +386,11 @@ Partial Public Class FormPrg
             Case "EditDatabase"
                 'Opens the folder. If the folder is deleted, then it will be created
                 If IO.Directory.Exists(Root.MyDatabasePath) = True Then
-                    Process.Start(If(IO.Path.DirectorySeparatorChar = "\"c, "explorer.exe", "xdg-open"), """" & Root.MyDatabasePath & """")
+                    Root.OpenWithDesktop(Root.MyDatabasePath)
                 Else
                     Try
                         IO.Directory.CreateDirectory(Root.MyDatabasePath)
-                        Process.Start(If(IO.Path.DirectorySeparatorChar = "\"c, "explorer.exe", "xdg-open"), """" & Root.MyDatabasePath & """")
+                        Root.OpenWithDesktop(Root.MyDatabasePath)
                     Catch ex As Exception
                         ErrorMessage.ShowDialog(Root.Translate("The database folder could not be created."), Root.Translate("File write permission error."), True)
                         Exit Sub
@@ -522,16 +522,7 @@ Partial Public Class FormPrg
     End Sub
 
     Private Sub ToolStripMenuItemOpenManualUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemOpenManualUpdate.Click
-        OpenDownloadPage()
-    End Sub
-
-    Public Sub OpenDownloadPage()
-        Try
-            Process.Start(Root.Translate("[downloadpage]"))
-        Catch ex As System.ComponentModel.Win32Exception
-            ' Mono 6.8 throws here instead of handing the address to xdg-open itself.
-            Process.Start("xdg-open", Root.Translate("[downloadpage]"))
-        End Try
+        Root.OpenWithDesktop(Root.Translate("[downloadpage]"))
     End Sub
 
     Private Sub CheckLightSourceIncluded_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckLightSourceCostIncluded.CheckedChanged

@@ -238,7 +238,7 @@ Public Class FormWelcome
 
 	Private Sub LinkLabBrisavik_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabBrisavik.LinkClicked
 		' Opens the link's shown text. For Brisavik this is the translated address.
-		System.Diagnostics.Process.Start(LinkLabBrisavik.Text)
+		Root.OpenWithDesktop(LinkLabBrisavik.Text)
 		LinkLabBrisavik.LinkVisited = True
 	End Sub
 	

@@ -344,7 +344,7 @@ Partial Public Class LCCclass
             Private Sub FolderItemDropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles Item.DropDownItemClicked
                 Select Case e.ClickedItem.Name
                     Case "EditDatabase"
-                        Process.Start(Root.MyDatabasePath)
+                        Root.OpenWithDesktop(Root.MyDatabasePath)
                     Case "Luminaire"
                         Dim AnyError As Boolean = False
 

@@ -562,6 +562,16 @@ Partial Public Class LCCclass
             Return Name
         End Function
 
+        ''' <summary>Hands an address, mail link or folder to the desktop's opener.</summary>
+        Public Sub OpenWithDesktop(ByVal Target As String)
+            Try
+                Process.Start(Target)
+            Catch ex As System.ComponentModel.Win32Exception
+                ' Mono 6.8 throws here instead of handing the target to xdg-open itself.
+                Process.Start("xdg-open", """" & Target & """")
+            End Try
+        End Sub
+
         ''' <summary>Keeps the printable area of the page being printed.</summary>
         Public Sub UpdatePrinterSettings(ByVal e As Printing.PrintPageEventArgs)
             PrinterPaperRect = e.MarginBounds
