@@ -65,6 +65,19 @@ Public Class OutputTests
     End Sub
 
     <Fact>
+    Public Sub CostGrowthStartsAtTheInvestmentAndCrossesTheExistingSolutionAtThePayOffTime()
+        Dim Existing As Solution = Project.Node.Nodes(0).Tag
+        Dim NewOne As Solution = Project.Node.Nodes(1).Tag
+        Dim Growth As Double() = NewOne.CostGrowthArray(100)
+        Dim Old As Double() = Existing.CostGrowthArray(100)
+        Assert.Equal(NewOne.TotalInvestmentCost, Growth(0))
+        Assert.True(Growth(0) > Old(0))
+        Dim PayOff As Integer = CInt(Math.Ceiling(NewOne.DepreciationTime / Project.CalculationPeriod.ValueAsDouble * 100))
+        Assert.InRange(PayOff, 1, 100)
+        Assert.True(Growth(PayOff - 1) > Old(PayOff - 1) And Growth(PayOff) < Old(PayOff))
+    End Sub
+
+    <Fact>
     Public Sub NegativeValuesAreGroupedWithoutASpaceAfterTheSign()
         Assert.Equal({"-585", "-4 650", "12 345.5"}, {-585, -4650, 12345.5}.Select(Function(V) Form.FormatValue(V, "EUR", False, 1)(0).Replace(",", ".")))
     End Sub
