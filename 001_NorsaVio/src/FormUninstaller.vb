@@ -210,7 +210,12 @@ Public Class FormUninstaller
     End Sub
 
     Private Sub LinkLabelSendQuestion_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelSendQuestion.LinkClicked
-        System.Diagnostics.Process.Start("mailto:questions@calculator-support.example")
+        Try
+            System.Diagnostics.Process.Start("mailto:questions@calculator-support.example")
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Mono 6.8 throws here instead of handing the address to xdg-open itself.
+            System.Diagnostics.Process.Start("xdg-open", "mailto:questions@calculator-support.example")
+        End Try
     End Sub
 
 #End Region
