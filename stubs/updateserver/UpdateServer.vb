@@ -60,47 +60,8 @@ Module UpdateServer
         Return If(File.Exists(FilePath), File.ReadAllBytes(FilePath), Nothing)
     End Function
 
-    ' The server side of Updater.IsValidServer: the same computation as Updater.EncryptKey.
+    ' The server side of Updater.IsValidServer: what the client's own EncryptKey computes for the key.
     Function EncryptKey(ByVal Key As String) As String
-        Dim KeyMultiples() As Integer = {1, 1, 1, 1, 1, 1, 1, 1}
-        Dim ReversKey As String = StrReverse(Key)
-        Dim TempKey As String = ""
-        Dim ii As Integer = 0
-        Dim DividersMultiplier = 7
-
-        For mm As Integer = 1 To Key.Length
-            Dim A As String = Mid(Key, mm, 1)
-            Dim B As String = Mid(ReversKey, mm, 1)
-            Dim NewVal As Double = ((Asc(A) * KeyMultiples(ii) / DividersMultiplier + mm) + (Asc(B) / 2))
-
-            NewVal = Int(NewVal)
-            Do Until NewVal <= 122
-                NewVal -= KeyMultiples(ii)
-            Loop
-            Do Until NewVal >= 48
-                NewVal += 11
-            Loop
-
-            If NewVal = 58 Then NewVal = 74
-            If NewVal = 59 Then NewVal = 73
-            If NewVal = 60 Then NewVal = 75
-            If NewVal = 61 Then NewVal = 76
-            If NewVal = 62 Then NewVal = 70
-            If NewVal = 63 Then NewVal = 78
-            If NewVal = 64 Then NewVal = 71
-            If NewVal = 91 Then NewVal = 55
-            If NewVal = 92 Then NewVal = 50
-            If NewVal = 93 Then NewVal = 71
-            If NewVal = 94 Then NewVal = 57
-            If NewVal = 95 Then NewVal = 70
-            If NewVal = 96 Then NewVal = 51
-
-            TempKey &= Chr(NewVal)
-            DividersMultiplier = NewVal
-            ii += 1
-            If ii > 7 Then ii = 0
-        Next
-
-        Return TempKey
+        Return New ZendaFen.Updater(ZendaFen.LCCclass.ProgramCompanies.Indoor, "", "", "", False, False).EncryptKey(Key)
     End Function
 End Module
