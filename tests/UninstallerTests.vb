@@ -1,6 +1,10 @@
 Public Class UninstallerTests
     <Fact>
-    Public Sub RemovesOnlyTheTickedMyLuminairesOfEveryUser()
+    Public Sub RemovesTheCalculatorsDatabaseAndEveryUsersMyLuminairesButNotTheSettings()
+        ' The database where the calculator puts it, so the test fails when the two programs disagree.
+        Dim DBImages As String = New Root().CompanyDBImagePath
+        Directory.CreateDirectory(DBImages)
+        File.WriteAllText(Path.Combine(DBImages, "a.jpg"), "i")
         Dim Homes As String = Path.Combine(Path.GetTempPath(), "untest" & Guid.NewGuid.ToString("N"))
         Dim OldConfig As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
         For Each User As String In {"user", "other"}
@@ -14,7 +18,7 @@ Public Class UninstallerTests
         Try
             Dim Form As New NorsaVio.FormUninstaller
             Dim Box = Function(Name As String) CType(Form.Controls.Find(Name, True)(0), CheckBox)
-            Box("CheckBoxRemoveDB").Checked = False
+            Box("CheckBoxRemoveDB").Checked = True
             Box("CheckBoxRemoveSettings").Checked = False
             Box("CheckBoxRemoveMyDBs").Checked = True
             Form.Page = NorsaVio.FormUninstaller.Pages.UninstallingFiles
@@ -23,6 +27,7 @@ Public Class UninstallerTests
             Do While Info.Text <> "Additional files uninstalled successfully" And Now < Until
                 Application.DoEvents()
             Loop
+            Assert.False(File.Exists(Path.Combine(DBImages, "a.jpg")))
             For Each User As String In {"user", "other"}
                 Dim Dir As String = Path.Combine(Homes, User, ".config", "Life Cycle Cost calculator")
                 Assert.False(Directory.Exists(Path.Combine(Dir, "My luminaires")))

@@ -109,7 +109,7 @@ Public Class FormUninstaller
 
     Public ReadOnly Property DBPath() As String
         Get
-            DBPath = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Life Cycle Cost calculator\DB"
+            DBPath = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Life Cycle Cost calculator\db"
         End Get
     End Property
 
