@@ -203,4 +203,25 @@ Public Class ProjectTests
         Assert.True(R.LoadLuminaireFile(Menu.DropDownItems(1).Tag, L.Solution.Node))
         Assert.Equal(LuminaireXml(L), LuminaireXml(L.Solution.Node.LastNode.Tag))
     End Sub
+
+    <Fact>
+    Public Sub RemovingALuminaireTypeOrASolutionSelectsItsParent()
+        Dim F As FormPrg = GuideTests.DefaultForm(Of FormPrg)()
+        F.newProject()
+        Dim Tree As TreeView = GuideTests.Find(Of TreeView)(F, "projTree")
+        Dim Sol As New Solution(F.Root, Tree.Nodes(0).Nodes.Add("Solution"))
+        Dim L As New Luminaire(F.Root, Sol.Node.Nodes.Add("Luminaire"))
+        ' Answers Yes to the question RemoveTreeNode asks.
+        Dim Answer As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Answer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(M) M.Modal).ToList.ForEach(Sub(M) M.DialogResult = DialogResult.Yes)
+        Answer.Start()
+        For Each Node As TreeNode In {L.Node, Sol.Node}
+            Dim Parent As TreeNode = Node.Parent
+            Tree.SelectedNode = Node
+            Assert.True(F.RemoveTreeNode(Node))
+            Assert.Same(Parent, Tree.SelectedNode)
+        Next
+        Answer.Stop()
+        Assert.Empty(Tree.Nodes(0).Nodes)
+    End Sub
 End Class

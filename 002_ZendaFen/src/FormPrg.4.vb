@@ -381,7 +381,8 @@ Partial Public Class FormPrg
                     Next
                     ' Only the tree node is removed here. Marking the project unsaved makes
                     ' DiscardProject ask before it is dropped.
-                    projTree.SelectedNode.Remove()
+                    projTree.SelectedNode = Node.Parent
+                    Node.Remove()
                     Root.Project.Saved = False
                     Return True
                 End If
@@ -394,7 +395,8 @@ Partial Public Class FormPrg
                             Root.Project.VisiblePages.Remove(p.Value)
                         End If
                     Next
-                    projTree.SelectedNode.Remove()
+                    projTree.SelectedNode = Node.Parent
+                    Node.Remove()
                     Root.Project.Saved = False
                     Return True
                 End If

@@ -564,6 +564,8 @@ Partial Public Class LCCclass
 
         ''' <summary>Hands an address, mail link or folder to the desktop's opener.</summary>
         Public Sub OpenWithDesktop(ByVal Target As String)
+            ' Windows' shell opens an address without a scheme in the browser; xdg-open needs one.
+            If Target.StartsWith("www.") Then Target = "http://" & Target
             Try
                 Process.Start(Target)
             Catch ex As System.ComponentModel.Win32Exception
