@@ -118,6 +118,8 @@ Public Class OutputTests
         Zoom.Text = "80"
         Assert.Equal(0.8, Preview.Zoom)
         Assert.Equal("80", Root.OutputZoom)
+        Zoom.Text = "0"
+        Assert.Equal(0.8, Preview.Zoom)
     End Sub
 
     <Fact>

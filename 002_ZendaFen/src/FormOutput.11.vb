@@ -107,9 +107,9 @@ Partial Public Class FormOutput
         If ComboBoxZoom.Text <> "" Then
             ' Removes the percent sign, if typed
             sZoom = ComboBoxZoom.Text.TrimEnd("%"c)
-            ' Text that is not numeric after the sign is removed leaves the zoom and the stored
-            ' setting unchanged.
-            If IsNumeric(sZoom) Then
+            ' Text that is not a positive number after the sign is removed leaves the zoom and the
+            ' stored setting unchanged.
+            If IsNumeric(sZoom) AndAlso CDbl(sZoom) > 0 Then
                 PrintPreviewOutput.Zoom = CDbl(sZoom) / 100
                 ' The zoom is stored as the combo box shows it.
                 Root.OutputZoom = ComboBoxZoom.Text

@@ -448,9 +448,9 @@ Partial Public Class FormOutput
         e.Graphics.DrawString(Translate("Present energy cost"), Me.FontHeading3, Me.BrushEnergy, New RectangleF(LabelPos, LargeLabelSize), Me.FormatHeading)
         ' Present energy cost is taken from the luminaire as a per-type total and divided by the
         ' count for the per-luminaire column.
-        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentEnergyCost(True, True) / Luminaire.NumberOfLuminairesAsValue.ValueAsDouble, Project.UnitCurrency.Text), unitwidth, New  _
+        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentEnergyCost(True, True) / Luminaire.NumberOfLuminairesAsValue.ValueAsDouble, Project.UnitCurrency.Text, False, 2), unitwidth, New  _
         RectangleF(New PointF(LabelPos.X + ColumnStart1, LabelPos.Y), LabelSize), Brushes.Black, e, Me.FontValue)
-        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentEnergyCost(True, True), Project.UnitCurrency.Text), unitwidth, New  _
+        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentEnergyCost(True, True), Project.UnitCurrency.Text, False, 2), unitwidth, New  _
         RectangleF(New PointF(LabelPos.X + ColumnStart2, LabelPos.Y), LabelSize), Me.BrushEnergy, e, Me.FontValue)
         ' This is the first present-value point on the second arrow, after the investment total.
         ArrowPoints.Add(New PointF(LabelPos.X + ColumnStart2 + LabelSize.Width, LabelPos.Y + Me.LineHeight / 2))
@@ -537,13 +537,13 @@ Partial Public Class FormOutput
         'per light source
         'per luminaire
 
-        Me.WriteColumnValue(FormatValue((Luminaire.LightSourcePrice.ValueAsDouble + Luminaire.LightSourceReplacementCost.ValueAsDouble) * Luminaire.PresentLigtSourceFactor(Double.NaN), Project.UnitCurrency.Text), unitwidth, New  _
+        Me.WriteColumnValue(FormatValue((Luminaire.LightSourcePrice.ValueAsDouble + Luminaire.LightSourceReplacementCost.ValueAsDouble) * Luminaire.PresentLigtSourceFactor(Double.NaN), Project.UnitCurrency.Text, False, 2), unitwidth, New  _
         RectangleF(New PointF(LabelPos.X + ColumnStart0, LabelPos.Y), LabelSize), Brushes.Black, e, Me.FontValue)
         ' The per-luminaire value is the per-type present total divided by the count. It is not
         ' the per-source value times the source count.
-        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentLightSourceCost(Double.NaN) / Luminaire.NumberOfLuminairesAsValue.ValueAsDouble, Project.UnitCurrency.Text), unitwidth, New  _
+        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentLightSourceCost(Double.NaN) / Luminaire.NumberOfLuminairesAsValue.ValueAsDouble, Project.UnitCurrency.Text, False, 2), unitwidth, New  _
         RectangleF(New PointF(LabelPos.X + ColumnStart1, LabelPos.Y), LabelSize), Brushes.Black, e, Me.FontValue)
-        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentLightSourceCost(Double.NaN), Project.UnitCurrency.Text), unitwidth, New  _
+        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentLightSourceCost(Double.NaN), Project.UnitCurrency.Text, False, 2), unitwidth, New  _
         RectangleF(New PointF(LabelPos.X + ColumnStart2, LabelPos.Y), LabelSize), Me.BrushLightSource, e, Me.FontValue)
         ' The present light source cost is the next point on the second arrow.
         ArrowPoints.Add(New PointF(LabelPos.X + ColumnStart2 + LabelSize.Width, LabelPos.Y + Me.LineHeight / 2))
@@ -612,9 +612,9 @@ Partial Public Class FormOutput
             'Present ballast cost
             e.Graphics.DrawString(Translate("Present ballast cost"), Me.FontHeading3, Me.BrushBallast, New RectangleF(LabelPos, LargeLabelSize), Me.FormatHeading)
             ' Present ballast cost is a per-type total divided by the count.
-            Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentBallastCost(Double.NaN) / Luminaire.NumberOfLuminairesAsValue.ValueAsDouble, Project.UnitCurrency.Text), unitwidth, New  _
+            Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentBallastCost(Double.NaN) / Luminaire.NumberOfLuminairesAsValue.ValueAsDouble, Project.UnitCurrency.Text, False, 2), unitwidth, New  _
             RectangleF(New PointF(LabelPos.X + ColumnStart1, LabelPos.Y), LabelSize), Brushes.Black, e, Me.FontValue)
-            Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentBallastCost(Double.NaN), Project.UnitCurrency.Text), unitwidth, New  _
+            Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentBallastCost(Double.NaN), Project.UnitCurrency.Text, False, 2), unitwidth, New  _
             RectangleF(New PointF(LabelPos.X + ColumnStart2, LabelPos.Y), LabelSize), Me.BrushBallast, e, Me.FontValue)
             ' This point is added only when ballast changes are enabled, so the second arrow links
             ' either five or six points.
@@ -667,9 +667,9 @@ Partial Public Class FormOutput
         End If
         'Present maintenance cost
         e.Graphics.DrawString(Translate("Present maintenance cost"), Me.FontHeading3, Me.BrushMaintenance, New RectangleF(LabelPos, New SizeF(LargeLabelSize.Width, Me.LineHeight)), Me.FormatHeading)
-        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentMaintenanceCost(Double.NaN) / Luminaire.NumberOfLuminairesAsValue.ValueAsDouble, Project.UnitCurrency.Text), unitwidth, New  _
+        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentMaintenanceCost(Double.NaN) / Luminaire.NumberOfLuminairesAsValue.ValueAsDouble, Project.UnitCurrency.Text, False, 2), unitwidth, New  _
         RectangleF(New PointF(LabelPos.X + ColumnStart1, LabelPos.Y), LabelSize), Brushes.Black, e, Me.FontValue)
-        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentMaintenanceCost(Double.NaN), Project.UnitCurrency.Text), unitwidth, New  _
+        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentMaintenanceCost(Double.NaN), Project.UnitCurrency.Text, False, 2), unitwidth, New  _
         RectangleF(New PointF(LabelPos.X + ColumnStart2, LabelPos.Y), LabelSize), Me.BrushMaintenance, e, Me.FontValue)
         ' The present maintenance cost is the last subtotal point before the grand total.
         ArrowPoints.Add(New PointF(LabelPos.X + ColumnStart2 + LabelSize.Width, LabelPos.Y + Me.LineHeight / 2))
@@ -680,7 +680,7 @@ Partial Public Class FormOutput
         e.Graphics.DrawString(Translate("Total luminaire cost"), Me.FontHeading2, Brushes.Black, New RectangleF(LabelPos, New SizeF(LargeLabelSize.Width, Me.LargeLineHeight)), Me.FormatHeading)
         ' The grand total is drawn in the larger heading font, 2 units higher, across all three
         ' value columns. Its right edge therefore matches the per-type column's right edge.
-        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentCost(Double.NaN), Project.UnitCurrency.Text), unitwidth, New  _
+        Me.WriteColumnValue(FormatValue(Luminaire.TotalPresentCost(Double.NaN), Project.UnitCurrency.Text, False, 2), unitwidth, New  _
         RectangleF(LabelPos.X + ColumnStart0, LabelPos.Y - 2, ValuesSize.Width, Me.LargeLineHeight), Brushes.Black, e, Me.FontHeading3)
         ' This row is LargeLineHeight tall, so the arrow's end point is placed halfway down the
         ' large row rather than a normal one.
