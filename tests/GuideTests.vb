@@ -1,9 +1,7 @@
 ''' <summary>The company database viewer and the three guides, run on the data files that ship with ZendaFen.</summary>
 Public Class GuideTests
-    Implements IDisposable
+    Inherits UserFolderTest
 
-    ReadOnly OldConfig As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
-    ReadOnly Config As String = Path.Combine(Path.GetTempPath(), "guidetest" & Guid.NewGuid.ToString("N"))
     ReadOnly Prg As FormPrg
     ReadOnly Tree As TreeView
     ReadOnly Lum As Luminaire
@@ -19,7 +17,6 @@ Public Class GuideTests
     End Function
 
     Public Sub New()
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Config)
         ' A new project with one solution holding one selected luminaire type, as the main window builds them.
         Prg = DefaultForm(Of FormPrg)()
         Prg.prgPath = Path.GetDirectoryName(GetType(FormPrg).Assembly.Location)
@@ -30,11 +27,6 @@ Public Class GuideTests
         Lum = New Luminaire(Prg.Root, SolNode.Nodes.Add("Luminaire"))
         Tree.SelectedNode = Lum.Node
         Prg.LoadValuesToForm(Lum.Node)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", OldConfig)
-        If Directory.Exists(Config) Then Directory.Delete(Config, True)
     End Sub
 
     <Fact>

@@ -4,22 +4,9 @@ Imports ZendaFen
 
 ''' <summary>The main window's jobs: projects, solutions and luminaires, their files and My luminaires.</summary>
 Public Class ProjectTests
-    Implements IDisposable
+    Inherits UserFolderTest
 
-    ReadOnly OldConfig As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
-    ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "projtest" & Guid.NewGuid.ToString("N"))
-    ReadOnly R As Root
-
-    Public Sub New()
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Dir)
-        Directory.CreateDirectory(Dir)
-        R = New Root
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", OldConfig)
-        Directory.Delete(Dir, True)
-    End Sub
+    ReadOnly R As New Root
 
     ''' <summary>A project as newProject, BtnCreateSolution and NewEmptyLuminaire build it.</summary>
     Private Function NewLuminaire() As Luminaire
@@ -139,7 +126,7 @@ Public Class ProjectTests
             Convert.ToBase64String(Q.YourLogoBuffer), Q.Notes.Text, Q.UnitWattage.Text, Q.UnitCurrency.Text, Q.Node.Nodes(0).Text,
             CType(Q.Node.Nodes(0).Tag, Solution).Existing, CType(Q.Node.Nodes(0).Tag, Solution).Notes, LuminaireXml(Q.Node.Nodes(0).Nodes(0).Tag))
         Dim Before As String = Fields(P)
-        P.FilePath = Path.Combine(Dir, "office.lcc")
+        P.FilePath = Path.Combine(Config, "office.lcc")
         P.Save()
 
         Dim Open As New Root.OpenProject(R)
@@ -154,7 +141,7 @@ Public Class ProjectTests
 
     <Fact>
     Public Sub AnOldTextProjectIsOpened()
-        Dim FilePath As String = Path.Combine(Dir, "old.lcc")
+        Dim FilePath As String = Path.Combine(Config, "old.lcc")
         File.WriteAllText(FilePath, String.Join(vbCrLf, "Brisavik Life Cycle Cost Calculator project file", "File version: 1.08",
             "Project>Old>2008-01-02>5>2>15>0.7>0.3>Kari>1>2>k@x>Co>Dept>Road 1>0150 Oslo>a^b>W>NOK",
             "Solutions>7<T5<Existing-True|Included-False|new^lamps>",
@@ -175,13 +162,13 @@ Public Class ProjectTests
     Public Sub ALuminaireFileMakesTheSameLuminaireAgain()
         Dim L As Luminaire = NewLuminaire()
         L.LightSourceName.Text = "T5 28 W" : L.UsageFactor = "80"
-        Dim FilePath As String = Path.Combine(Dir, "spot.lccl")
+        Dim FilePath As String = Path.Combine(Config, "spot.lccl")
         L.SaveLuminaireFile(FilePath)
         Assert.True(R.LoadLuminaireFile(FilePath, L.Solution.Node))
         Assert.Equal(2, L.Solution.Node.Nodes.Count)
         Assert.Equal(LuminaireXml(L), LuminaireXml(L.Solution.Node.LastNode.Tag))
         Assert.Equal("10 - Acme Spot A1", L.Solution.Node.LastNode.Text)
-        Assert.False(R.LoadLuminaireFile(Path.Combine(Dir, "none.lccl"), L.Solution.Node))
+        Assert.False(R.LoadLuminaireFile(Path.Combine(Config, "none.lccl"), L.Solution.Node))
     End Sub
 
     <Fact>

@@ -1,19 +1,6 @@
 ''' <summary>Root's own rules: settings, recent projects, number text, default prices.</summary>
 Public Class RootTests
-    Implements IDisposable
-
-    ReadOnly OldConfig As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
-    ReadOnly Config As String = Path.Combine(Path.GetTempPath(), "roottest" & Guid.NewGuid.ToString("N"))
-
-    Public Sub New()
-        ' Mono reads XDG_CONFIG_HOME (its ApplicationData) on every call, so each test gets a clean user folder.
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Config)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", OldConfig)
-        If Directory.Exists(Config) Then Directory.Delete(Config, True)
-    End Sub
+    Inherits UserFolderTest
 
     <Fact>
     Public Sub SettingsSavedAreReadBackOnTheNextStart()
