@@ -33,7 +33,7 @@ Module UpdateServer
                 Loop
                 Dim Body As Byte() = Content(Uri.UnescapeDataString(Url.AbsolutePath).TrimStart("/"c), Url.Query)
                 Dim Head As String = If(Body Is Nothing, "HTTP/1.1 404 Not Found", "HTTP/1.1 200 OK") & vbCrLf &
-                    "Content-Length: " & If(Body Is Nothing, 0, Body.Length) & vbCrLf & "Connection: close" & vbCrLf & vbCrLf
+                    "Content-Length: " & If(Body Is Nothing, 0, Body.Length) & vbCrLf & "Connection: close" & vbCrLf & "Proxy-Connection: close" & vbCrLf & vbCrLf
                 Console.WriteLine(Now.ToString("HH:mm:ss ") & Head.Split(CChar(vbCr))(0) & "  " & Url.ToString())
                 Stream.Write(Encoding.ASCII.GetBytes(Head), 0, Head.Length)
                 If Body IsNot Nothing Then Stream.Write(Body, 0, Body.Length)
