@@ -48,7 +48,7 @@ Public Class ErrorMessage
         TableLayoutPanelEMail.Visible = ShowContact
 
         ' Show the dialog
-        ShowDialog()
+        Return ShowDialog()
 
     End Function
 
