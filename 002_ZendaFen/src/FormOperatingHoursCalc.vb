@@ -142,8 +142,8 @@ Public Class FormOperatingHoursCalc
 
     ''' <summary>
     ''' This handler has no Focused check, unlike the others. It also runs when the days/week or
-    ''' weeks/year handlers write days/year, which carries their change on to hours/year and
-    ''' weeks/year. With days/week 5 and weeks/year 50, days/year becomes 250, and hours/year
+    ''' weeks/year handlers write days/year, which carries their change on to hours/year and, unless
+    ''' weeks/year has focus, to weeks/year. With days/week 5 and weeks/year 50, days/year becomes 250, and hours/year
     ''' becomes hours/day × 250.
     ''' </summary>
     Private Sub TextDayspYear_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextDayspYear.TextChanged
@@ -156,7 +156,7 @@ Public Class FormOperatingHoursCalc
                 TextHpYear.Text = CStr(CDbl(TextHpDay.Text) * CDbl(TextDayspYear.Text))
             End If
 
-            If isPosNumber(TextDayspWeek.Text) Then
+            If isPosNumber(TextDayspWeek.Text) And Not TextWeekspYear.Focused Then
                 'If days/week is filled in, calculate weeks/year
                 '   - Weeks/year = days/year  / days/week
                 TextWeekspYear.Text = CStr(Math.Round(CDbl(TextDayspYear.Text) / CDbl(TextDayspWeek.Text), 2))
