@@ -162,7 +162,10 @@ Partial Public Class FormOutput
                 Dim DelLogo As Double = 25 / ImageLogo.Height
                 If DelLogo > 1 Then DelLogo = 1
                 LogoWidth = ImageLogo.Width * DelLogo
-                e.Graphics.DrawImage(New System.Drawing.Bitmap(ImageLogo, ImageLogo.Width * DelLogo, ImageLogo.Height * DelLogo), PageArea.X, PageArea.Y)
+                Using ScaledLogo As New System.Drawing.Bitmap(ImageLogo, ImageLogo.Width * DelLogo, ImageLogo.Height * DelLogo)
+                    e.Graphics.DrawImage(ScaledLogo, PageArea.X, PageArea.Y)
+                End Using
+                ImageLogo.Dispose()
             End If
 
             ' Centred on the midpoint between half the logo width and the right edge; with Right
@@ -213,6 +216,7 @@ Partial Public Class FormOutput
 
             e.Graphics.DrawString(strFooter, FontFooter, Brushes.Gray, (PageArea.Right + ImageBrisavik.Width / 2) / 2 + offset, LineStart + 3, FormatAlignCenter)
             e.Graphics.DrawString(Date.Now.Date, FontFooter, Brushes.Gray, PageArea.Right, LineStart + 19, FormatAlignRight)
+            FontFooter.Dispose()
 
             '---- Page output
 
