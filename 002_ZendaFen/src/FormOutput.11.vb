@@ -19,7 +19,7 @@ Partial Public Class FormOutput
         CurrentPageHead = 0 ' First page
 
         ' Updates the Print Preview
-        PrintPreviewOutput.Rows = TreePages.Nodes.Count
+        PrintPreviewOutput.Rows = Math.Max(1, PageHeadsToShow.Count)
         PrintPreviewOutput.InvalidatePreview()
 
     End Sub
