@@ -63,6 +63,7 @@ Partial Public Class FormOutput
         End If
 
         e.Graphics.DrawString(Project.Notes.Text, FontNormal, Brushes.Black, AreaNotes, sFormat)
+        sFormat.Dispose()
 
         sFormatAl = New StringFormat(StringFormatFlags.DisplayFormatControl)
         ' With Far line alignment, text sits at the bottom of its box: the title stays against the
@@ -111,6 +112,7 @@ Partial Public Class FormOutput
             e.Graphics.DrawString(Root.Translate("Energy price growth (inflation for energy price)"), FontHeading4, Brushes.Black, New RectangleF(p, New SizeF(225, FeedLine)), sFormatAl)
             WriteColumnValue(FormatValue(Project.EnergyPriceInflationAsValue.ValueAsDouble, "%"), ItemColWidth, New RectangleF(p.X + 225, p.Y, 75, FeedLine), Brushes.Black, e, FontValue)
         End If
+        sFormatAl.Dispose()
 
         If Project.OurLogo.Width > 1 Then
             ' The logo's bottom edge is fixed at Y 880, so taller logos reach higher. The
