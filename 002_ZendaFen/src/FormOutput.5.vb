@@ -343,6 +343,7 @@ Partial Public Class FormOutput
             Rotate.X += FirstColumnSize.Width + DeltaX + (ColumnSize.Width + FontSize + DeltaX) * iSolution
 
             ' SOLUTION HAS TO BE SET BEFORE DRAWSTRING(Solution.Name) IS MADE 
+            If FontSolution IsNot Nothing Then FontSolution.Dispose()
             If Solution.Existing Then
                 ' Italic bold marks the existing solution's name. FontSolution has to be set
                 ' before the name is drawn, because the regulated font at 311 is built from it.
@@ -365,6 +366,7 @@ Partial Public Class FormOutput
             ' The name font may be shrunk so the name fits in one heading box.
             Dim RegulatedFont As Font = getSizeRegulatedFont(e, Solution.Name, FontSolution, Size, 2.5)
             e.Graphics.DrawString(Solution.Name, RegulatedFont, Brushes.Black, New RectangleF(Rotate, Size), VerticalAndHorizontalTrimFormat)
+            RegulatedFont.Dispose()
 
             Rotate.Y += HeadingHeight
             If Solution.Existing Then
@@ -630,7 +632,7 @@ Partial Public Class FormOutput
         Next
 
         If Project.HasExisting = False Then
-            e.Graphics.DrawString(Root.Translate("No solution is existing"), FontValue, Brushes.Black, New RectangleF(TextPosition, New SizeF(PageArea.Width - TextPosition.X, LineHeight)), VerticalTrimFormat)
+            e.Graphics.DrawString(Root.Translate("No solution is existing"), FontValue, Brushes.Black, New RectangleF(TextPosition, New SizeF(PageArea.Right - TextPosition.X, LineHeight)), VerticalTrimFormat)
         End If
 
     End Function
