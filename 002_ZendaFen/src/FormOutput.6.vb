@@ -85,6 +85,7 @@ Partial Public Class FormOutput
             ' Column i starts at the left edge + label width + i column widths.
             R2 = R : R2.X = CInt(R2.X + (SolutionHeaderSize.Width + ColumnSize.Width * i))
             ' Existing solutions are shown in bold italic.
+            If FontSolution IsNot Nothing Then FontSolution.Dispose()
             If ActiveSolution.Existing Then
                 FontSolution = New System.Drawing.Font("Arial", 4, _
                                              (System.Drawing.FontStyle.Bold Or _
