@@ -112,6 +112,7 @@ Partial Public Class FormOutput
             Cell.X += ColumnSize.Width + (RowSize.Width * Counter)
 
             'Styling
+            If FontSolution IsNot Nothing Then FontSolution.Dispose()
             If Solution.Existing Then
                 ' Italic marks the existing solution. A new font is built for each column because
                 ' the style depends on the solution.
