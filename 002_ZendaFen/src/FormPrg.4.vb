@@ -124,9 +124,11 @@ Partial Public Class FormPrg
                     If luminaire.ControlEquipmentCost.Valid Then
                         ' The per-luminaire figure is the total divided by the number of
                         ' luminaires, rounded to 2 decimals. For example, 1000 / 3 gives 333.33.
-                        ' When the total is invalid the text here is left as it was, and the field
+                        ' When the total is invalid the text here is cleared, and the field
                         ' only takes the total's colour.
                         TextControlEqPerLum.Text = Root.AddDecimal(Math.Round(luminaire.ControlEquipmentCost.ValueAsDouble / luminaire.NumberOfLuminairesAsValue.ValueAsDouble, 2))
+                    Else
+                        TextControlEqPerLum.Text = ""
                     End If
                 Else
                     TextControlEqPerLum.Text = ""
@@ -137,6 +139,8 @@ Partial Public Class FormPrg
                     TextOtherCostsPerLum.BackColor = TextOtherCosts.BackColor
                     If luminaire.OtherCosts.Valid Then
                         TextOtherCostsPerLum.Text = Root.AddDecimal(Math.Round(luminaire.OtherCosts.ValueAsDouble / luminaire.NumberOfLuminairesAsValue.ValueAsDouble, 2))
+                    Else
+                        TextOtherCostsPerLum.Text = ""
                     End If
                 Else
                     TextOtherCostsPerLum.Text = ""
