@@ -211,4 +211,23 @@ Public Class ProjectTests
         Answer.Stop()
         Assert.Empty(Tree.Nodes(0).Nodes)
     End Sub
+
+    <Fact>
+    Public Sub OtherCostsPerLuminaireAreTimesTheCountAndAMissingCountIsNoError()
+        Dim F As FormPrg = GuideTests.DefaultForm(Of FormPrg)()
+        F.newProject()
+        Dim Tree As TreeView = GuideTests.Find(Of TreeView)(F, "projTree")
+        Dim L As New Luminaire(F.Root, New Solution(F.Root, Tree.Nodes(0).Nodes.Add("Solution")).Node.Nodes.Add("Luminaire"))
+        Tree.SelectedNode = L.Node
+        Dim PerLuminaire As TextBox = GuideTests.Find(Of TextBox)(F, "TextOtherCostsPerLum")
+        Dim Validate As Action = Sub() GetType(FormPrg).GetMethod("TextOtherCostsPerLum_Validating", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(F, {PerLuminaire, New CancelEventArgs})
+        L.NumberOfLuminairesAsString = "4"
+        PerLuminaire.Text = "5"
+        Validate()
+        Assert.Equal(20, L.OtherCosts.ValueAsDouble)
+        L.NumberOfLuminairesAsString = ""
+        PerLuminaire.Text = "6"
+        Validate()
+        Assert.False(L.OtherCosts.Valid)
+    End Sub
 End Class

@@ -76,9 +76,8 @@ Partial Public Class FormPrg
 
 #Region "TextOtherCostsPerLum"
     ''' <summary>
-    ''' Same scheme as the control equipment split. Here the count is read from
-    ''' TextNumberOfLuminaires.Text, and CDbl raises InvalidCastException if that text is not a
-    ''' number.
+    ''' Same scheme as the control equipment split. Here too the count is read from the model's
+    ''' NumberOfLuminairesAsValue.
     ''' </summary>
     Private Sub TextOtherCostsPerLum_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextOtherCostsPerLum.Validating
         Dim CurLum As Luminaire = projTree.SelectedNode.Tag
@@ -88,7 +87,7 @@ Partial Public Class FormPrg
             If IsNumeric(TextOtherCostsPerLum.Text) Then
                 ' For example, 62.5 per luminaire times 4 luminaires is stored as an other-costs
                 ' total of 250.
-                CurLum.OtherCosts.Text = Math.Round(CDbl(TextOtherCostsPerLum.Text) * CDbl(TextNumberOfLuminaires.Text), 2)
+                CurLum.OtherCosts.Text = Math.Round(CDbl(TextOtherCostsPerLum.Text) * CurLum.NumberOfLuminairesAsValue.ValueAsDouble, 2)
                 TextOtherCosts.Text = CurLum.OtherCosts.Text
             Else
                 TextOtherCosts.Text = ""
