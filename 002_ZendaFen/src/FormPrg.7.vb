@@ -317,6 +317,7 @@ Partial Public Class FormPrg
             ' succeeds.
             Try
                 Image = Image.FromFile(OpenFileDialogImage.FileName)
+                Image.Dispose()
             Catch ex As Exception
                 IsValidImage = False
                 MessageBox.Show(Translate("Could not load image file.") & ControlChars.NewLine & Translate("Please contact Brisavik for more information. (www.brisavik.com)"), Root.ProgramTitleShort)
@@ -340,6 +341,7 @@ Partial Public Class FormPrg
                 ' CInt rounds the scaled size to the nearest integer, with halves going to the
                 ' even number. A 333 pixel width at 0.6 gives 199.8, which becomes 200.
                 Root.Project.OurLogo = New Bitmap(Image, CInt(Image.Size.Width * ResizeFactor), CInt(Image.Size.Height * ResizeFactor))
+                Image.Dispose()
 
                 ' The picture box is given the bitmap stored on the project, so the preview and
                 ' the project hold the same logo object.
@@ -357,6 +359,7 @@ Partial Public Class FormPrg
             Dim Image As Image
             Try
                 Image = Image.FromFile(OpenFileDialogImage.FileName)
+                Image.Dispose()
             Catch ex As Exception
                 IsValidImage = False
                 MessageBox.Show(Translate("Could not load image file.") & ControlChars.NewLine & Translate("Please contact Brisavik for more information. (www.brisavik.com)"), Root.ProgramTitleShort)
@@ -372,6 +375,7 @@ Partial Public Class FormPrg
                 End If
                 If ResizeFactor > 1 Then ResizeFactor = 1
                 Root.Project.YourLogo = New Bitmap(Image, CInt(Image.Size.Width * ResizeFactor), CInt(Image.Size.Height * ResizeFactor))
+                Image.Dispose()
                 PictureBoxYourLogo.BackgroundImage = Root.Project.YourLogo
             End If
         End If
