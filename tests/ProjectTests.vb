@@ -22,6 +22,14 @@ Public Class ProjectTests
         Return L
     End Function
 
+    ''' <summary>Closes every modal dialog with Result, as a click on its button would, until stopped.</summary>
+    Private Shared Function Answering(ByVal Result As DialogResult) As Windows.Forms.Timer
+        Dim Answer As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Answer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(M) M.Modal).ToList.ForEach(Sub(M) M.DialogResult = Result)
+        Answer.Start()
+        Return Answer
+    End Function
+
     Private Function LuminaireXml(ByVal L As Luminaire) As String
         Dim Text As New StringWriter
         Using X As New Xml.XmlTextWriter(Text)
@@ -156,6 +164,12 @@ Public Class ProjectTests
         Assert.Equal({"Acme", "Line", "4", "90"}, {L.Manufacturer, L.Name, L.NumberOfLuminairesAsString, L.UsageFactorAsValue.ValueAsDouble.ToString})
         Assert.False(P.Pages(PageHead.PageType.PageLifeCycleCostDiagrams).Visible)
         Assert.True(P.Saved)
+        ' Another file version is refused, and the open project stays.
+        File.WriteAllText(FilePath, String.Join(vbCrLf, "Brisavik Life Cycle Cost Calculator project file", "File version: 1.07"))
+        Dim Answer As Windows.Forms.Timer = Answering(DialogResult.OK)
+        Assert.False(New Root.OpenProject(R).Open(FilePath))
+        Answer.Stop()
+        Assert.Same(P, R.Project)
     End Sub
 
     <Fact>
@@ -199,9 +213,7 @@ Public Class ProjectTests
         Dim Sol As New Solution(F.Root, Tree.Nodes(0).Nodes.Add("Solution"))
         Dim L As New Luminaire(F.Root, Sol.Node.Nodes.Add("Luminaire"))
         ' Answers Yes to the question RemoveTreeNode asks.
-        Dim Answer As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler Answer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(M) M.Modal).ToList.ForEach(Sub(M) M.DialogResult = DialogResult.Yes)
-        Answer.Start()
+        Dim Answer As Windows.Forms.Timer = Answering(DialogResult.Yes)
         For Each Node As TreeNode In {L.Node, Sol.Node}
             Dim Parent As TreeNode = Node.Parent
             Tree.SelectedNode = Node

@@ -41,7 +41,10 @@ Partial Public Class LCCclass
                             Root.Project.Saved = True
                         End If
                     ElseIf FileContent.StartsWith("Brisavik Life Cycle Cost Calculator project file") Then
-                        OpenProject11(FilePath)
+                        If OpenProject11(FilePath) = False Then
+                            SuccessfulOpen = False
+                            Return False
+                        End If
                         ' This must come after loading, because setters such as ProjectName set
                         ' Saved to False while the fields are filled.
                         Root.Project.Saved = True
@@ -156,15 +159,15 @@ Partial Public Class LCCclass
                 Dim NewNode As New TreeNode
                 Dim NewProject As New Project(Root, NewNode)
                 NewProject.FilePath = FilePath
-                Root.Project = NewProject
                 ' This drops that leading LF. A file with fewer than two lines throws here.
                 Tmpstring(1) = Tmpstring(1).Remove(0, 1)
-                ' Only the exact text "File version: 1.08" is accepted. By this point Root.Project
-                ' has already been replaced by the new, empty project.
+                ' Only the exact text "File version: 1.08" is accepted. Root.Project is replaced
+                ' by the new project only after this check.
                 If Tmpstring(1) <> "File version: 1.08" Then
                     My.Forms.ErrorMessage.ShowDialog(Root.Translate("Wrong file version. Could not open file."), "", True)
                     Return False
                 End If
+                Root.Project = NewProject
 
                 Dim StringArr() As String 'String array used to save values until assigned to a variable.
 
@@ -364,9 +367,9 @@ Partial Public Class LCCclass
 
                         If AnyError Then
                             My.Forms.ErrorMessage.ShowDialog(Root.Translate("Could not load the selected luminaire."), "", True)
-                            ' When loading fails, the clicked item is removed from the top-level
-                            ' My luminaires menu so it cannot be chosen again.
-                            FormPrg.CreateLuminaireFromMyDatabaseToolStripMenuItem.DropDownItems.Remove(e.ClickedItem)
+                            ' When loading fails, the clicked item is removed from this folder's
+                            ' drop-down so it cannot be chosen again.
+                            Item.DropDownItems.Remove(e.ClickedItem)
                         End If
 
                 End Select
