@@ -103,7 +103,7 @@ Partial Public Class LCCclass
                 ' Logos are always stored as JPEG bytes, whatever format the assigned bitmap had.
                 ' These are the bytes Save writes as Base64.
                 Value.Save(stream, System.Drawing.Imaging.ImageFormat.Jpeg)
-                OurLogoBuffer = stream.GetBuffer()
+                OurLogoBuffer = stream.ToArray()
                 Me.Saved = False
             End Set
         End Property
@@ -119,7 +119,7 @@ Partial Public Class LCCclass
             Set(ByVal Value As System.Drawing.Bitmap)
                 Dim stream As New IO.MemoryStream
                 Value.Save(stream, System.Drawing.Imaging.ImageFormat.Jpeg)
-                YourLogoBuffer = stream.GetBuffer()
+                YourLogoBuffer = stream.ToArray()
                 Me.Saved = False
             End Set
         End Property
