@@ -586,6 +586,7 @@ Partial Public Class LCCclass
             SaveXML(XML)
             XML.WriteEndElement()
             XML.Close()
+            Return True
         End Function
 
     End Class
