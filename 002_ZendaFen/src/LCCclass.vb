@@ -219,7 +219,7 @@ Partial Public Class LCCclass
                                 If LineContent.Length > LanguageTypeColumn Then
                                     LineOutput = LineContent(LanguageTypeColumn)
                                 Else
-                                    LineOutput = LineContent(1)
+                                    If LineContent.Length > 1 Then LineOutput = LineContent(1)
                                 End If
 
                                 'No translation found, use english
