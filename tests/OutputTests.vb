@@ -75,6 +75,9 @@ Public Class OutputTests
         Dim PayOff As Integer = CInt(Math.Ceiling(NewOne.DepreciationTime / Project.CalculationPeriod.ValueAsDouble * 100))
         Assert.InRange(PayOff, 1, 100)
         Assert.True(Growth(PayOff - 1) > Old(PayOff - 1) And Growth(PayOff) < Old(PayOff))
+        ' Without interest and inflation, the energy curve ends at the energy cost of the whole period.
+        Project.AnnualInterest.Text = "0" : Project.Inflation.Text = "0"
+        Assert.Equal(NewOne.TotalPresentEnergyCost, NewOne.CostGrowthArray(100, False, True, False, False, False).Last, 6)
     End Sub
 
     <Fact>

@@ -344,7 +344,7 @@ Partial Public Class FormOutput
             Dim Values As Double() = CostGrowth(Kind)
             If Previous Is Nothing OrElse Not Values.SequenceEqual(Previous) Then
                 ' CostGrowthArray spreads its Samples + 1 values over the period in equal steps.
-                DrawDiagramLine(Area, Values, Period / Values.Length, Period, MaxCost, CostColour(Kind), Root.Translate(Names(Kind)), Row, e)
+                DrawDiagramLine(Area, Values, Period / (Values.Length - 1), Period, MaxCost, CostColour(Kind), Root.Translate(Names(Kind)), Row, e)
                 Row += 1
             End If
             Previous = Values
@@ -374,7 +374,7 @@ Partial Public Class FormOutput
                 Dim X As Single = Area.X + PayOff / Period * Area.Width
                 If Not Double.IsInfinity(PayOff) Then e.Graphics.DrawLine(New Pen(CostColour(Sl), 1) With {.DashStyle = DashStyle.Dash}, X, Area.Y, X, Area.Bottom)
             End If
-            DrawDiagramLine(Area, Curves(Sl), Period / Curves(Sl).Length, Period, MaxCost, CostColour(Sl), Name, Sl, e)
+            DrawDiagramLine(Area, Curves(Sl), Period / (Curves(Sl).Length - 1), Period, MaxCost, CostColour(Sl), Name, Sl, e)
         Next
     End Function
 

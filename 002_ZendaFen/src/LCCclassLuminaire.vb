@@ -158,11 +158,11 @@ Partial Public Class LCCclass
         Public ReadOnly Property CostGrowthArray(ByVal Samples As Integer, Optional ByVal AddInvestmentCost As Boolean = True, Optional ByVal AddEnergyCost As Boolean = True, Optional ByVal AddLightSourceCost As Boolean = True, Optional ByVal AddBallastCost As Boolean = True, Optional ByVal AddMaintenanceCost As Boolean = True) As Double()
             Get
                 ' An upper bound of Samples gives Samples + 1 entries, with index 0 at time zero.
-                ' The step divides the period by that length, so Samples = 100 over 20 years gives
-                ' steps of 20 / 101 years.
+                ' The step divides the period by the number of steps, Samples, so Samples = 100
+                ' over 20 years gives steps of 20 / 100 years.
                 Dim Returner() As Double = New Double(Samples) {}
                 ' Calculate the time points
-                Dim TimePerStep As Double = Project.CalculationPeriod.ValueAsDouble / Returner.Length
+                Dim TimePerStep As Double = Project.CalculationPeriod.ValueAsDouble / (Returner.Length - 1)
                 Dim NextTime As Double
                 ' Initialize variables
                 Dim InflationFactor As Double = Project.Inflation.ValueAsDouble / 100 + 1
