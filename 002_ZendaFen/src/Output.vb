@@ -2,8 +2,8 @@ Imports LJVcls
 
 Public Class Output
     Public Root As LCCclass.Root
-    Public AvaliablePages As TreeNode
-    Private TranslateID As Dictionary(Of String, String)
+    Public AvaliablePages As New TreeNode
+    Private TranslateID As New Dictionary(Of String, String)
     Public Sub New(ByVal SetRoot As LCCclass.Root)
 
         Root = SetRoot
@@ -11,7 +11,7 @@ Public Class Output
         ' Page IDs map to English titles and must be added before AddPageType uses them.
         TranslateID.Add("PageTitle", "Title")
         TranslateID.Add("PageProjectNotes", "Project notes")
-        TranslateID.Add("PageLuminaireSolutionCosts", "Luminaire solution costs")
+        TranslateID.Add("PageLuminaireSolutionCostComparison", "Luminaire solution cost comparison")
         TranslateID.Add("PagePayOffCalculation", "Pay-Off calculation")
         TranslateID.Add("PageCO2EmmisionDiagram", "CO2 emmision diagram")
 
@@ -37,13 +37,13 @@ Public Class Output
 
             AddPageType(SolutionPageTypeNode, "PageSolutionSummary", Root.Project.Node.Nodes(i).Tag)
             AddPageType(SolutionPageTypeNode, "PageSolutionNotes", Root.Project.Node.Nodes(i).Tag)
-            SolutionPageTypeNode = AddPageType(SolutionPageTypeNode, "PageLuminaires", Root.Project.Node.Nodes(i).Tag)
+            Dim LuminairesNode As TreeNode = AddPageType(SolutionPageTypeNode, "PageLuminaires", Root.Project.Node.Nodes(i).Tag)
 
             ' Each luminaire under a solution gets two cost pages. With no luminaires the loop is
             ' skipped.
             For p As Integer = 0 To Root.Project.Node.Nodes(i).Nodes.Count - 1
-                AddPageType(SolutionPageTypeNode, "PageLuminaireSolutionCosts", Root.Project.Node.Nodes(i).Nodes(p).Tag)
-                AddPageType(SolutionPageTypeNode, "PagePresentValueCalculation", Root.Project.Node.Nodes(i).Nodes(p).Tag)
+                AddPageType(LuminairesNode, "PageLuminaireSolutionCosts", Root.Project.Node.Nodes(i).Nodes(p).Tag)
+                AddPageType(LuminairesNode, "PagePresentValueCalculation", Root.Project.Node.Nodes(i).Nodes(p).Tag)
             Next
 
         Next
