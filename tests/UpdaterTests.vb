@@ -45,6 +45,7 @@ Public Class UpdaterTests
         Dim Updater As ZendaFen.Updater = NewUpdater()
         For ii As Integer = 1 To 30
             Assert.True(Updater.IsValidServer())
+            Assert.Matches("^[0-9A-Za-z]{8}$", Updater.CreateKey())
         Next
     End Sub
 End Class

@@ -625,8 +625,7 @@ Public Class Updater
                     checkstr = tempstr.Remove(0, 19)
                     checkstr = checkstr.Replace(",", ".")
                     checkstr = checkstr.Trim(ControlChars.Tab)
-                    If IsNumeric(checkstr) Then
-                        Version = CDbl(checkstr)
+                    If Double.TryParse(checkstr, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, Version) Then
                         If IsLanguageFile Then Exit Do
                     Else
                         Return 0
@@ -675,11 +674,12 @@ Public Class Updater
     Public Function Download(ByVal Url As String) As Byte()
 
         Dim DownloadBuffer(0) As Byte
+        Dim WebResponse As WebResponse = Nothing
         Try
             Dim WebRequest As WebRequest = WebRequest.Create(Url)
             Dim WebProxy As New WebProxy("updates.example", True)
             WebRequest.Proxy = WebProxy
-            Dim WebResponse As WebResponse = WebRequest.GetResponse
+            WebResponse = WebRequest.GetResponse
             ReDim DownloadBuffer(WebResponse.ContentLength - 1)
 
             For ii As Integer = 0 To DownloadBuffer.Length - 1
@@ -692,7 +692,8 @@ Public Class Updater
             WebRequest.Abort()
             Return DownloadBuffer
         Catch e As Exception
-            Return DownloadBuffer
+            If WebResponse IsNot Nothing Then WebResponse.Close()
+            Return New Byte(0) {}
         End Try
 
     End Function
@@ -700,11 +701,12 @@ Public Class Updater
     Public Function Download(ByVal Url As String, ByVal WorkerToReportTo As System.ComponentModel.BackgroundWorker) As Byte()
 
         Dim DownloadBuffer(0) As Byte
+        Dim WebResponse As WebResponse = Nothing
         Try
             Dim WebRequest As WebRequest = WebRequest.Create(Url)
             Dim WebProxy As New WebProxy("updates.example", True)
             WebRequest.Proxy = WebProxy
-            Dim WebResponse As WebResponse = WebRequest.GetResponse
+            WebResponse = WebRequest.GetResponse
             ReDim DownloadBuffer(WebResponse.ContentLength - 1)
             Dim ReportCounter As Integer = 0
 
@@ -714,6 +716,8 @@ Public Class Updater
 
                 If ReportCounter > 1024 Then
                     If WorkerToReportTo.CancellationPending = True Then
+                        WebResponse.Close()
+                        WebRequest.Abort()
                         Return New Byte(0) {}
                     Else
                         ReportCounter = 0
@@ -727,7 +731,8 @@ Public Class Updater
             WebRequest.Abort()
             Return DownloadBuffer
         Catch e As Exception
-            Return DownloadBuffer
+            If WebResponse IsNot Nothing Then WebResponse.Close()
+            Return New Byte(0) {}
         End Try
 
     End Function
@@ -755,11 +760,17 @@ Public Class Updater
             Return False
         End If
 
-        ReDim DownloadBuffer(WebResponse.ContentLength - 1)
+        Try
+            ReDim DownloadBuffer(WebResponse.ContentLength - 1)
 
-        For ii As Integer = 0 To DownloadBuffer.Length - 1
-            DownloadBuffer(ii) = WebResponse.GetResponseStream.ReadByte
-        Next
+            For ii As Integer = 0 To DownloadBuffer.Length - 1
+                DownloadBuffer(ii) = WebResponse.GetResponseStream.ReadByte
+            Next
+        Catch e As Exception
+            WebResponse.Close()
+            WebRequest.Abort()
+            Return False
+        End Try
 
         WebResponse.Close()
         WebRequest.Abort()
@@ -848,7 +859,12 @@ Public Class Updater
         Dim DecompressinStream As New GZipStream(CompressedStream, CompressionMode.Decompress)
 
         ' Fill the ByteBuffer with the decompressed file
-        DecompressinStream.Read(ByteBuffer, 0, OriginalFileSize)
+        Dim TotalRead As Integer = 0
+        Dim ReadCount As Integer
+        Do
+            ReadCount = DecompressinStream.Read(ByteBuffer, TotalRead, OriginalFileSize - TotalRead)
+            TotalRead += ReadCount
+        Loop While ReadCount > 0 AndAlso TotalRead < OriginalFileSize
 
         ' Return the decompressed file
         Return ByteBuffer
@@ -888,7 +904,7 @@ Public Class Updater
     Public Function CreateKey(Optional ByVal Length As Integer = 8) As String
         Dim Result As String = ""
         For ii As Integer = 0 To Length - 1
-            Dim tempasc As Byte = 65 + 74 * SecureRnd()
+            Dim tempasc As Byte = 48 + 74 * SecureRnd()
             If tempasc = 58 Then tempasc = 65
             If tempasc = 59 Then tempasc = 66
             If tempasc = 60 Then tempasc = 67
