@@ -368,10 +368,10 @@ Partial Public Class FormOutput
                     If Root.ProgramCompany = LCCclass.ProgramCompanies.GartetorNO Then
                         If Page.Type = LCCclass.PageHead.PageType.PageWattagePerAreaAndVolumeComparison Then Continue For
                     End If
-                    Dim mtvsaS2 As TreeNode = Page.CreateTreeNode
-                    mtvsaS2.ImageIndex = 0
-                    mtvsaS2.SelectedImageIndex = 0
-                    TreePages.Nodes.Add(mtvsaS2)
+                    Dim PageNode As TreeNode = Page.CreateTreeNode
+                    PageNode.ImageIndex = 0
+                    PageNode.SelectedImageIndex = 0
+                    TreePages.Nodes.Add(PageNode)
                 Next
                 ' With no pages both group boxes are disabled. Otherwise the first node is
                 ' selected, which runs TreePages_AfterSelect to set the move buttons.

@@ -427,8 +427,8 @@ Partial Public Class LCCclass
                         '---------------------- loop through all luminaires ------------------------------
                         For j As Integer = 0 To sol.Node.Nodes.Count - 1
 
-                            Dim nden As Luminaire = sol.Node.Nodes(j).Tag
-                            Dim LumTn As TreeNode = SolTn.Nodes.Add(nden.GetName)
+                            Dim Lum As Luminaire = sol.Node.Nodes(j).Tag
+                            Dim LumTn As TreeNode = SolTn.Nodes.Add(Lum.GetName)
 
                             LumTn.ImageIndex = 4
                             LumTn.SelectedImageIndex = 4
@@ -436,7 +436,7 @@ Partial Public Class LCCclass
                             If LastNode Then LumTn.Expand()
 
                             '---------------------- get all luminaire pages ------------------------------
-                            For Each pg As KeyValuePair(Of PageHead.PageType, PageHead) In nden.Pages
+                            For Each pg As KeyValuePair(Of PageHead.PageType, PageHead) In Lum.Pages
                                 LumTn.Nodes.Add(pg.Value.CreateTreeNode)
                             Next
 
@@ -509,10 +509,10 @@ Partial Public Class LCCclass
                 '---------------------- loop through all luminaires ------------------------------
                 For j As Integer = 0 To sol.Node.Nodes.Count - 1
 
-                    Dim nden As Luminaire = sol.Node.Nodes(j).Tag
+                    Dim Lum As Luminaire = sol.Node.Nodes(j).Tag
 
                     '---------------------- get all luminaire pages ------------------------------
-                    For Each pg As KeyValuePair(Of PageHead.PageType, PageHead) In nden.Pages
+                    For Each pg As KeyValuePair(Of PageHead.PageType, PageHead) In Lum.Pages
                         If PageStates.ContainsKey(pg.Key) Then pg.Value.Visible = PageStates(pg.Key)
                     Next
 

@@ -296,8 +296,8 @@ Partial Public Class LCCclass
                         For Each XMLLuminaire As XmlNode In XMLSolution.ChildNodes.Item(SolutionElementNr).ChildNodes
                             ' Each luminaire element gets a new child node, appended after
                             ' existing ones, so loading twice duplicates luminaires.
-                            Dim TempTreeNoddert As TreeNode = Node.Nodes.Add("")
-                            Dim NewLuminaire As New Luminaire(Root, TempTreeNoddert)
+                            Dim NewLuminaireNode As TreeNode = Node.Nodes.Add("")
+                            Dim NewLuminaire As New Luminaire(Root, NewLuminaireNode)
                             NewLuminaire.LoadXML(XMLLuminaire, AllValuesLoaded, Message)
                         Next
 
