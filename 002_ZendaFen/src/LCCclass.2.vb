@@ -171,7 +171,7 @@ Partial Public Class LCCclass
 
                 Dim StringArr() As String 'String array used to save values until assigned to a variable.
 
-                For i As Integer = 2 To CInt(Tmpstring.Length - 1)
+                For i As Integer = 2 To Tmpstring.Length - 1
                     ' This strips the LF again. A file that ends with a line break leaves a final
                     ' empty record, which matches no Case below.
                     Tmpstring(i) = Tmpstring(i).Remove(0, 1)
@@ -269,7 +269,7 @@ Partial Public Class LCCclass
                             ' Each entry has the form "name|True" or "name|False", and entries are
                             ' separated by '<'. Unknown names are ignored. A known name that
                             ' appears twice throws on VisiblePagesList.Add.
-                            For j As Integer = 0 To CType(TmpstringArr.Length - 1, Integer)
+                            For j As Integer = 0 To TmpstringArr.Length - 1
                                 Dim tmpstring2() As String = TmpstringArr(j).Split(CChar("|"))
                                 If PageTypesList.ContainsKey(tmpstring2(0)) Then
                                     ' Any text other than exactly "True" means the page is hidden.
