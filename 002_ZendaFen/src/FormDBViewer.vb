@@ -12,22 +12,23 @@ Public Class FormDBViewer
             ' has six "\;" and SearchString has six ";", so each typed value must line up with its
             ' own field. Without a "*" the text matches as a field prefix. With a "*", the text
             ' after the last "*" must end the field. Example: name "ABC", other boxes empty, all
-            ' types: "\;ABC.*\;.*\;.*\;.*\;.*\;". Name "A*B" gives "\;A.*B\;...". Reading this
-            ' property also updates LabSearchPattern.
+            ' types: "\;ABC.*\;.*\;.*\;.*\;.*\;". Name "A*B" gives "\;A.*B\;...". Typed text is
+            ' escaped, so "*" is the only wildcard. Reading this property also updates
+            ' LabSearchPattern.
             Dim Str As String = "\;"
-            Str &= TextLuminaireName.Text
+            Str &= Regex.Escape(TextLuminaireName.Text).Replace("\*", "*")
             If Not TextLuminaireName.Text.Contains("*") Then Str &= "*"
-            Str &= "\;" & TextArticleNumber.Text
+            Str &= "\;" & Regex.Escape(TextArticleNumber.Text).Replace("\*", "*")
             If Not TextArticleNumber.Text.Contains("*") Then Str &= "*"
-            Str &= "\;" & TextNumberOfLightSources.Text
+            Str &= "\;" & Regex.Escape(TextNumberOfLightSources.Text).Replace("\*", "*")
             If Not TextNumberOfLightSources.Text.Contains("*") Then Str &= "*"
-            Str &= "\;" & TextLightSourceWattage.Text
+            Str &= "\;" & Regex.Escape(TextLightSourceWattage.Text).Replace("\*", "*")
             If Not TextLightSourceWattage.Text.Contains("*") Then Str &= "*"
             Dim CmbBoxTxt As String = ComboBoxMountingType.Text
             ' The combo holds translated texts, so the "all types" entry is recognised by its
             ' translated wording and turned into a wildcard.
             If CmbBoxTxt = MountingTypesShowAllTranslation Then CmbBoxTxt = "*"
-            Str &= "\;" & CmbBoxTxt
+            Str &= "\;" & Regex.Escape(CmbBoxTxt).Replace("\*", "*")
             If Not CmbBoxTxt.Contains("*") Then Str &= "*"
 
             Str &= "\;"
@@ -566,6 +567,10 @@ Public Class FormDBViewer
         Threading.Monitor.Exit(LuminaireItemsToAdd)
 
         For Each Item As Luminaire In Luminaires
+            If BWorker.CancellationPending Then
+                e.Cancel = True
+                Exit For
+            End If
             If myRegEx.IsMatch(Item.SearchString) Then
                 Threading.Monitor.Enter(LuminaireItemsToAdd)
                 LuminaireItemsToAdd.Add(Item.Item)
@@ -612,7 +617,12 @@ Public Class FormDBViewer
     ''' </summary>
     Private Sub TimerSearch_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerSearch.Tick
         TimerSearch.Stop()
-        If BWorker.IsBusy Then BWorker.CancelAsync()
+        ' A running search is cancelled first; the timer tries again once it has stopped.
+        If BWorker.IsBusy Then
+            BWorker.CancelAsync()
+            TimerSearch.Start()
+            Exit Sub
+        End If
         ListViewLuminaires.Items.Clear()
 
         If DBLoaded Then
