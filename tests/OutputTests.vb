@@ -81,6 +81,17 @@ Public Class OutputTests
     End Sub
 
     <Fact>
+    Public Sub WithNoValidPageListedTheOutputWindowStillLoads()
+        ' Only the pay-off page is listed, and with no existing solution it is not valid.
+        Project.SetVisibleStateForAllPages(False)
+        Project.Pages(PageHead.PageType.PagePayOffCalculation).Visible = True
+        CType(Project.Node.Nodes(0).Tag, Solution).Existing = False
+        CType(Member("PageHeadsToShow"), ArrayList).Clear()
+        Click("FormOutput_Load")
+        Assert.Empty(CType(Member("PageHeadsToShow"), ArrayList))
+    End Sub
+
+    <Fact>
     Public Sub NegativeValuesAreGroupedWithoutASpaceAfterTheSign()
         Assert.Equal({"-585", "-4 650", "12 345.5"}, {-585, -4650, 12345.5}.Select(Function(V) Form.FormatValue(V, "EUR", False, 1)(0).Replace(",", ".")))
     End Sub

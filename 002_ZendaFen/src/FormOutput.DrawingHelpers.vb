@@ -126,8 +126,8 @@ Partial Public Class FormOutput
 
             For Each Node As TreeNode In TreePages.Nodes
 
-                ' Selects the tree node whose Tag is the first head being shown.
-                If Object.Equals(Node.Tag, PageHeadsToShow(0)) Then
+                ' Selects the tree node whose Tag is the first head being shown, if any is shown.
+                If PageHeadsToShow.Count > 0 AndAlso Object.Equals(Node.Tag, PageHeadsToShow(0)) Then
                     TreePages.SelectedNode = Node
                     Exit For
                 End If
@@ -136,7 +136,7 @@ Partial Public Class FormOutput
 
             CurrentPageHead = 0
             ' One preview row per page head; CurrentPageHead starts again at the first.
-            PrintPreviewOutput.Rows = PageHeadsToShow.Count
+            PrintPreviewOutput.Rows = Math.Max(1, PageHeadsToShow.Count)
             PrintPreviewOutput.InvalidatePreview()
 
         End If
