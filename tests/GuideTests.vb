@@ -43,6 +43,24 @@ Public Class GuideTests
         Find(Of TextBox)(Viewer, "TextLuminaireName").Text = "arvo"
         Dim Search As New Text.RegularExpressions.Regex(Viewer.PatternString, Text.RegularExpressions.RegexOptions.IgnoreCase)
         Assert.Equal({"40-2281", "40-4141"}, Rows.Where(Function(R) Search.IsMatch(R.SearchString)).Select(Function(R) R.ArticleNumber))
+        ' Typed text is taken as it is: a dot is no wildcard and a bracket no error.
+        For Each Typed In {"arvo.2", "arvo ("}
+            Find(Of TextBox)(Viewer, "TextLuminaireName").Text = Typed
+            Search = New Text.RegularExpressions.Regex(Viewer.PatternString, Text.RegularExpressions.RegexOptions.IgnoreCase)
+            Assert.Empty(Rows.Where(Function(R) Search.IsMatch(R.SearchString)))
+        Next
+
+        ' A search started while the last one still runs waits for it, then lists its own rows.
+        Find(Of TextBox)(Viewer, "TextLuminaireName").Text = "arvo"
+        Dim SearchTick As MethodInfo = Viewer.GetType.GetMethod("TimerSearch_Tick", BindingFlags.Instance Or BindingFlags.NonPublic)
+        SearchTick.Invoke(Viewer, {Nothing, EventArgs.Empty})
+        SearchTick.Invoke(Viewer, {Nothing, EventArgs.Empty})
+        Dim List As ListView = Find(Of ListView)(Viewer, "ListViewLuminaires")
+        Dim Until As Date = Now.AddSeconds(10)
+        While List.Items.Count < 2 And Now < Until
+            Application.DoEvents()
+        End While
+        Assert.Equal(2, List.Items.Count)
 
         Tree.SelectedNode = Lum.Node.Parent
         Dim Inserted As Luminaire = Rows(2).CreateLCCLuminaire()
@@ -51,6 +69,21 @@ Public Class GuideTests
         Assert.Equal({2, 72, 15000, 0.5, 50000}, {Inserted.NumberOfLightSources, Inserted.TotalLoad, Inserted.LightSourceLifeTime,
                      Inserted.ParasiticPower, Inserted.BallastLifeTimeWith10Reduction}.Select(Function(V) CDbl(V.ValueAsDouble)))
         Assert.True(Inserted.ParasiticPowerEnabled And Inserted.BallastChangesEnabled And Inserted.LightSourceIncluded)
+    End Sub
+
+    <Fact>
+    Public Sub TheStartGoesOnWhenANewerShippedDatabaseCannotReplaceTheInstalledOne()
+        Dim Installed As String = Prg.Root.CompanyDBPath & "\db.txt"
+        Directory.CreateDirectory(Prg.Root.CompanyDBPath)
+        Dim Before As Byte() = If(File.Exists(Installed), File.ReadAllBytes(Installed), Nothing)
+        File.WriteAllText(Installed, "Version:0")
+        Try
+            Using Lock As New FileStream(Installed, FileMode.Open, FileAccess.Read, FileShare.Read) ' open in another program
+                Assert.True(Prg.initCompanyDB()) ' the shipped db.txt has version 1
+            End Using
+        Finally
+            If Before Is Nothing Then File.Delete(Installed) Else File.WriteAllBytes(Installed, Before)
+        End Try
     End Sub
 
     <Fact>

@@ -325,7 +325,11 @@ Partial Public Class FormPrg
                 ' Only a strictly newer bundled version replaces the database. For example, 2.1
                 ' over 2.0 is copied, while an equal or older version is kept.
                 If installedVersion > companyDBVersion Then
-                    File.Copy(Root.CompanyDBBackupFilePath, Root.CompanyDBPath & "\db.txt", True)
+                    Try
+                        File.Copy(Root.CompanyDBBackupFilePath, Root.CompanyDBPath & "\db.txt", True)
+                    Catch ex As Exception
+
+                    End Try
                 End If
             End If
         End If
